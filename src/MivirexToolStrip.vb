@@ -7,6 +7,10 @@ Public Class MivirexToolStrip
     Private BTPermissoes_ As String = "{ALL}"
     Private TipoToolStrip As TipoTool = TipoTool.DefaultTool
 
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
 
     Protected Overrides Sub OnLayoutCompleted(ByVal e As EventArgs)
         MyBase.OnLayoutCompleted(e)

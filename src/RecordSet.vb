@@ -129,12 +129,13 @@ Public Class clsRecordSet
         ''' RowsAffected. SQLite errors come back as plain Exception, so callers cannot catch
         ''' SQLiteException.
         ''' </summary>
-        Public Sub Execute(ByVal Query As String)
+        Public Sub Execute(ByVal Query As String, ByVal ParamArray Valores() As Object)
 
             Dim MyCommand As SQLiteCommand
 
             Try
                 MyCommand = New SQLiteCommand(Query, myConnection)
+                AddParametros(MyCommand, Valores)
                 intRowsAffected = MyCommand.ExecuteNonQuery
             Catch ex As SQLiteException
                 Throw New Exception(ex.Message)
@@ -146,18 +147,28 @@ Public Class clsRecordSet
         ''' Returns the first column of the first row, or Nothing when there is none. On error the
         ''' query text is added to the message.
         ''' </summary>
-        Public Function ExecuteReturn(ByVal Query As String) As Object
+        Public Function ExecuteReturn(ByVal Query As String, ByVal ParamArray Valores() As Object) As Object
 
             Dim MyCommand As SQLiteCommand
 
             Try
                 MyCommand = New SQLiteCommand(Query, myConnection)
+                AddParametros(MyCommand, Valores)
                 ExecuteReturn = MyCommand.ExecuteScalar
             Catch ex As SQLiteException
                 Throw New Exception(ex.Message & vbNewLine & Query)
             End Try
 
         End Function
+
+        ''' <summary>
+        ''' Values are bound to @p0, @p1... in order.
+        ''' </summary>
+        Private Sub AddParametros(ByVal MyCommand As SQLiteCommand, ByVal Valores() As Object)
+            For i As Integer = 0 To Valores.Length - 1
+                MyCommand.Parameters.AddWithValue("@p" & i, Valores(i))
+            Next
+        End Sub
 
         ''' <summary>
         ''' Does nothing while the connection is open or executing, so a second call with another

@@ -1,0 +1,68 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class MDIMain
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.mnuPrincipal = New System.Windows.Forms.MenuStrip
+        Me.mnuFerramentas = New System.Windows.Forms.ToolStripMenuItem("Ferramentas")
+        Me.mnuUsuarios = New System.Windows.Forms.ToolStripMenuItem("Usuários")
+        Me.mnuSair = New System.Windows.Forms.ToolStripMenuItem("Sair")
+        Me.systrayRepro = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.imglstGrdvTriggers = New System.Windows.Forms.ImageList(Me.components)
+        Me.mnuPrincipal.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'mnuPrincipal
+        '
+        Me.mnuPrincipal.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFerramentas, Me.mnuSair})
+        Me.mnuPrincipal.Name = "mnuPrincipal"
+        '
+        'mnuFerramentas
+        '
+        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUsuarios})
+        Me.mnuFerramentas.Name = "mnuFerramentas"
+        Me.mnuUsuarios.Name = "mnuUsuarios"
+        Me.mnuSair.Name = "mnuSair"
+        '
+        'systrayRepro
+        '
+        Me.systrayRepro.Text = "RePro"
+        '
+        'imglstGrdvTriggers
+        '
+        Me.imglstGrdvTriggers.ImageSize = New System.Drawing.Size(16, 16)
+        '
+        'MDIMain
+        '
+        Me.ClientSize = New System.Drawing.Size(800, 600)
+        Me.Controls.Add(Me.mnuPrincipal)
+        Me.IsMdiContainer = True
+        Me.MainMenuStrip = Me.mnuPrincipal
+        Me.Name = "MDIMain"
+        Me.Text = "RePro"
+        Me.mnuPrincipal.ResumeLayout(False)
+        Me.mnuPrincipal.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents mnuPrincipal As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFerramentas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUsuarios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSair As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents systrayRepro As System.Windows.Forms.NotifyIcon
+    Friend WithEvents imglstGrdvTriggers As System.Windows.Forms.ImageList
+
+End Class

@@ -1,0 +1,56 @@
+''' <summary>
+''' The main window: a menu that opens each screen as an MDI child. Closing it hides it to the
+''' tray, from where a double-click asks for the login again.
+''' </summary>
+Public Class MDIMain
+
+    ''' <summary>
+    ''' 0 and 1 show every menu; 2 hides the administration screens.
+    ''' </summary>
+    Public Sub HideMenu(ByVal intApenas As Integer)
+        Dim blnTudo As Boolean = (intApenas <= 1)
+        mnuUsuarios.Visible = blnTudo
+    End Sub
+
+    Private Sub AbrirForm(ByVal frm As Form)
+        frm.MdiParent = Me
+        frm.Icon = Me.Icon
+        frm.Show()
+        frm.BringToFront()
+    End Sub
+
+    Private Sub MDIMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        systrayRepro.Icon = Me.Icon
+        imglstGrdvTriggers.Images.Add("ok", Imagem(Color.Green))
+        imglstGrdvTriggers.Images.Add("no", Imagem(Color.Red))
+    End Sub
+
+    Private Function Imagem(ByVal Cor As Color) As Bitmap
+        Imagem = New Bitmap(16, 16)
+        Using g As Graphics = Graphics.FromImage(Imagem)
+            g.FillEllipse(New SolidBrush(Cor), 3, 3, 10, 10)
+        End Using
+    End Function
+
+    Private Sub MDIMain_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Visible = False
+            systrayRepro.Visible = True
+        End If
+    End Sub
+
+    Private Sub systrayRepro_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles systrayRepro.DoubleClick
+        frmLogin.SplashStart = False
+        frmLogin.Show()
+    End Sub
+
+    Private Sub mnuSair_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSair.Click
+        End
+    End Sub
+
+    Private Sub mnuUsuarios_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuUsuarios.Click
+        AbrirForm(New frmFerramentasUsuarios)
+    End Sub
+
+End Class
