@@ -18,6 +18,10 @@ Partial Class MDIMain
         Me.mnuPrincipal = New System.Windows.Forms.MenuStrip
         Me.mnuFerramentas = New System.Windows.Forms.ToolStripMenuItem("Ferramentas")
         Me.mnuUsuarios = New System.Windows.Forms.ToolStripMenuItem("Usuários")
+        Me.mnuVariaveis = New System.Windows.Forms.ToolStripMenuItem("Variáveis")
+        Me.mnuWebServices = New System.Windows.Forms.ToolStripMenuItem("Web Services")
+        Me.mnuCaracteres = New System.Windows.Forms.ToolStripMenuItem("Caracteres")
+        Me.mnuChaves = New System.Windows.Forms.ToolStripMenuItem("Chaves")
         Me.mnuSair = New System.Windows.Forms.ToolStripMenuItem("Sair")
         Me.systrayRepro = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.imglstGrdvTriggers = New System.Windows.Forms.ImageList(Me.components)
@@ -31,7 +35,7 @@ Partial Class MDIMain
         '
         'mnuFerramentas
         '
-        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUsuarios})
+        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves})
         Me.mnuFerramentas.Name = "mnuFerramentas"
         Me.mnuUsuarios.Name = "mnuUsuarios"
         Me.mnuSair.Name = "mnuSair"
@@ -61,6 +65,10 @@ Partial Class MDIMain
     Friend WithEvents mnuPrincipal As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFerramentas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUsuarios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVariaveis As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWebServices As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCaracteres As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChaves As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSair As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents systrayRepro As System.Windows.Forms.NotifyIcon
     Friend WithEvents imglstGrdvTriggers As System.Windows.Forms.ImageList

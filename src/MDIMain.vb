@@ -53,4 +53,20 @@ Public Class MDIMain
         AbrirForm(New frmFerramentasUsuarios)
     End Sub
 
+    Private Sub mnuVariaveis_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVariaveis.Click
+        AbrirForm(New frmFerramentasVariaveis)
+    End Sub
+
+    Private Sub mnuWebServices_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWebServices.Click
+        AbrirForm(New frmFerramentasWebServices)
+    End Sub
+
+    Private Sub mnuCaracteres_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCaracteres.Click
+        AbrirForm(New frmFerramentasCaracteres)
+    End Sub
+
+    Private Sub mnuChaves_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuChaves.Click
+        AbrirForm(New frmFerramentasChaves)
+    End Sub
+
 End Class

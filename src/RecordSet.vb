@@ -50,6 +50,27 @@ Public Class clsRecordSet
         End Property
 
         ''' <summary>
+        ''' Item and fields are other names of Field.
+        ''' </summary>
+        Public Property Item(ByVal FieldName As String) As Object
+            Get
+                Return Field(FieldName)
+            End Get
+            Set(ByVal Value As Object)
+                Field(FieldName) = Value
+            End Set
+        End Property
+
+        Public Property fields(ByVal FieldName As String) As Object
+            Get
+                Return Field(FieldName)
+            End Get
+            Set(ByVal Value As Object)
+                Field(FieldName) = Value
+            End Set
+        End Property
+
+        ''' <summary>
         ''' Converts the value to the column's type and flags the field as assigned. DBNull is
         ''' staged unchanged. Every integer type is staged as Long. A failed conversion, e.g. "abc"
         ''' into a Double column, throws here, before anything is written.
@@ -349,14 +370,15 @@ Public Class clsRecordSet
 
         ''' <summary>
         ''' With AddNew pending, this inserts one row from the staged fields and reloads the
-        ''' auto-number. Otherwise it writes the staged fields to every loaded row. AddNew stays in
-        ''' effect until Close, so a later Update inserts again.
+        ''' auto-number. Otherwise it writes the staged fields to every loaded row. AddNew covers
+        ''' this one Update only.
         ''' </summary>
         Public Sub Update()
 
             Try
 
                 If blnInsert Then
+                    blnInsert = False
                     CommitInsert()
 
                     GetSequence()

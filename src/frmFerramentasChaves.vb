@@ -403,6 +403,25 @@ Public Class frmFerramentasChaves
 
     End Sub
 
+    ''' <summary>
+    ''' Puts the item being edited into the items grid: over the row of the same order, or as a
+    ''' new row.
+    ''' </summary>
+    Private Sub LancarGrid()
+        Dim objValores() As Object = {txtOrdem.Text, txtID.Text, txtNome.Text, txtTipo.Text, txtMascara.Text}
+        With dgvChavesItens
+            For i As Integer = 0 To .RowCount - 1
+                If TrataNull(.Item(i, 0), TypeCode.String) = txtOrdem.Text Then
+                    .Rows(i).SetValues(objValores)
+                    SomaDigitos()
+                    Exit Sub
+                End If
+            Next
+            .Rows.Add(objValores)
+        End With
+        SomaDigitos()
+    End Sub
+
     Private Sub ItemCancelarOperacao()
         LimpaForm(gpbElementos)
         gpbElementos.Enabled = False

@@ -18,14 +18,17 @@ Public Module Programa
     End Sub
 
     ''' <summary>
-    ''' Runs the action, closing each message box it opens; returns how many were closed.
+    ''' Runs the action, answering each message box it opens with Yes (or OK); returns how many.
     ''' </summary>
     Public Function FecharDialogos(ByVal acao As Action) As Integer
         Dim intFechados As Integer
         Dim tmr As New Timer With {.Interval = 100}
         AddHandler tmr.Tick, Sub()
                                  For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
-                                     If frm.Modal Then frm.Close() : intFechados += 1
+                                     If Not frm.Modal Then Continue For
+                                     Dim botoes = frm.Controls.OfType(Of Button).OrderBy(Function(b) If(b.DialogResult = DialogResult.Yes, 0, 1))
+                                     If botoes.Any Then botoes.First.PerformClick() Else frm.Close()
+                                     intFechados += 1
                                  Next
                              End Sub
         tmr.Start()
@@ -34,7 +37,20 @@ Public Module Programa
         Return intFechados
     End Function
 
-    Public Function Privado(ByVal obj As Object, ByVal nome As String) As Object
-        Return obj.GetType.GetMethod(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(obj, Nothing)
+    Public Function Privado(ByVal obj As Object, ByVal nome As String, ByVal ParamArray args() As Object) As Object
+        Return obj.GetType.GetMethod(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(obj, args)
+    End Function
+
+    ''' <summary>
+    ''' Clicks the enabled toolbar button with the tag, as a mouse click does.
+    ''' </summary>
+    Public Sub Clicar(ByVal barra As ToolStrip, ByVal tag As String)
+        Dim item As ToolStripItem = barra.Items.Cast(Of ToolStripItem).First(Function(i) CStr(i.Tag) = tag)
+        Assert.True(item.Enabled, tag & " desabilitado")
+        Privado(barra, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+    End Sub
+
+    Public Function Consulta(ByVal sql As String) As Object
+        Return RePro.mySQLite.ExecuteReturn(sql)
     End Function
 End Module
