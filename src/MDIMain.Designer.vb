@@ -22,6 +22,11 @@ Partial Class MDIMain
         Me.mnuWebServices = New System.Windows.Forms.ToolStripMenuItem("Web Services")
         Me.mnuCaracteres = New System.Windows.Forms.ToolStripMenuItem("Caracteres")
         Me.mnuChaves = New System.Windows.Forms.ToolStripMenuItem("Chaves")
+        Me.mnuAssinaturaArquivo = New System.Windows.Forms.ToolStripMenuItem("Validar Assinatura")
+        Me.mnuAssinaturaLote = New System.Windows.Forms.ToolStripMenuItem("Assinatura em Lote")
+        Me.mnuANSIToUTF8 = New System.Windows.Forms.ToolStripMenuItem("ANSI para UTF-8")
+        Me.mnuBuscarXML = New System.Windows.Forms.ToolStripMenuItem("Buscar XML")
+        Me.mnuManutencao = New System.Windows.Forms.ToolStripMenuItem("Manutenção da Base de Dados")
         Me.mnuSair = New System.Windows.Forms.ToolStripMenuItem("Sair")
         Me.systrayRepro = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.imglstGrdvTriggers = New System.Windows.Forms.ImageList(Me.components)
@@ -30,12 +35,12 @@ Partial Class MDIMain
         '
         'mnuPrincipal
         '
-        Me.mnuPrincipal.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFerramentas, Me.mnuSair})
+        Me.mnuPrincipal.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFerramentas, Me.mnuManutencao, Me.mnuSair})
         Me.mnuPrincipal.Name = "mnuPrincipal"
         '
         'mnuFerramentas
         '
-        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves})
+        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves, Me.mnuAssinaturaArquivo, Me.mnuAssinaturaLote, Me.mnuANSIToUTF8, Me.mnuBuscarXML})
         Me.mnuFerramentas.Name = "mnuFerramentas"
         Me.mnuUsuarios.Name = "mnuUsuarios"
         Me.mnuSair.Name = "mnuSair"
@@ -69,6 +74,11 @@ Partial Class MDIMain
     Friend WithEvents mnuWebServices As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuCaracteres As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuChaves As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAssinaturaArquivo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAssinaturaLote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuANSIToUTF8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBuscarXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuManutencao As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSair As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents systrayRepro As System.Windows.Forms.NotifyIcon
     Friend WithEvents imglstGrdvTriggers As System.Windows.Forms.ImageList

@@ -10,6 +10,7 @@ Public Class MDIMain
     Public Sub HideMenu(ByVal intApenas As Integer)
         Dim blnTudo As Boolean = (intApenas <= 1)
         mnuUsuarios.Visible = blnTudo
+        mnuManutencao.Visible = blnTudo
     End Sub
 
     Private Sub AbrirForm(ByVal frm As Form)
@@ -67,6 +68,26 @@ Public Class MDIMain
 
     Private Sub mnuChaves_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuChaves.Click
         AbrirForm(New frmFerramentasChaves)
+    End Sub
+
+    Private Sub mnuAssinaturaArquivo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAssinaturaArquivo.Click
+        AbrirForm(New frmFerramentasAssinaturaArquivo)
+    End Sub
+
+    Private Sub mnuAssinaturaLote_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAssinaturaLote.Click
+        AbrirForm(New frmFerramentasAssinaturaLote)
+    End Sub
+
+    Private Sub mnuANSIToUTF8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuANSIToUTF8.Click
+        AbrirForm(New frmFerramentasANSIToUTF8)
+    End Sub
+
+    Private Sub mnuBuscarXML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBuscarXML.Click
+        AbrirForm(New frmFerramentasBuscarXML)
+    End Sub
+
+    Private Sub mnuManutencao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuManutencao.Click
+        AbrirForm(New frmQueryEditor)
     End Sub
 
 End Class

@@ -276,6 +276,7 @@ Public Class clsRecordSet
                 tmpCommand.Connection = myConnection
                 tmpCommand.CommandText = Query
                 dr = tmpCommand.ExecuteReader
+                dr.Close()
                 myDA = New SQLiteDataAdapter(Query, myConnection)
                 myDS = New System.Data.DataSet("0")
                 myDA.FillSchema(myDS, SchemaType.Source, "0")

@@ -55,7 +55,8 @@ Public Class frmFerramentasANSIToUTF8
             End If
             StrResult = ""
             If File.Exists(strFileName) Then
-                Arquivo = New StreamReader(strFileName)
+                ' The file is ANSI (ISO-8859-1), so it is read as such.
+                Arquivo = New StreamReader(strFileName, System.Text.Encoding.GetEncoding("ISO-8859-1"))
                 ' ReadLine drops line breaks and the lines are joined directly, so "<a>\r\n<b/>"
                 ' loads as "<a><b/>".
                 linha = Arquivo.ReadLine

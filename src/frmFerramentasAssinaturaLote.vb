@@ -79,6 +79,37 @@ Public Class frmFerramentasAssinaturaLote
             Return False
         End Try
     End Function
+    ''' <summary>
+    ''' Checks the signature of one dropped file and adds its row: #, file, type, situation, note.
+    ''' </summary>
+    Private Sub AbrirXML(ByVal strFileName As String)
+        Dim strTipo As String = "", strElemento As String = "", strSituacao As String, strObs As String = ""
+        Try
+            Dim xmlDoc As New XmlDocument
+            xmlDoc.Load(strFileName)
+            strTipo = xmlDoc.DocumentElement.Name
+            Select Case strTipo
+                Case "NFe", "infNFe", "nfeProc", "enviNFe"
+                    strElemento = "NFe"
+                Case "cancNFe", "procCancNFe"
+                    strElemento = "cancNFe"
+                Case "inutNFe", "procInutNFe"
+                    strElemento = "inutNFe"
+            End Select
+            If strElemento = "" Then
+                strSituacao = "Documento sem assinatura"
+            ElseIf ValidarAssinaturaDigNFe(strFileName, strElemento) Then
+                strSituacao = "Assinatura válida!"
+            Else
+                strSituacao = "Assinatura inválida!"
+            End If
+        Catch ex As Exception
+            strSituacao = "Arquivo inválido"
+            strObs = ex.Message
+        End Try
+        dgvArquivos.Rows.Add(dgvArquivos.RowCount + 1, strFileName, strTipo, strSituacao, strObs)
+    End Sub
+
     Private Sub dgvArquivos_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
     End Sub
 

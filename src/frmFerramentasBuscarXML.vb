@@ -199,6 +199,40 @@ Public Class frmFerramentasBuscarXML
 
     End Function
 
+    ''' <summary>
+    ''' Lists the file when an element at the path (default namespace left out) matches the pattern,
+    ''' with Like, ignoring case unless "sensitive" is checked; a file that is not XML is listed with
+    ''' its error.
+    ''' </summary>
+    Private Sub VerificaXML(ByVal strFileName As String, ByVal strXPath As String, ByVal strValue As String)
+        Try
+            Dim xmlDoc As New Xml.XmlDocument
+            xmlDoc.XmlResolver = Nothing
+            xmlDoc.LoadXml(System.Text.RegularExpressions.Regex.Replace(File.ReadAllText(strFileName), "\sxmlns=""[^""]*""", ""))
+            For Each node As Xml.XmlNode In xmlDoc.SelectNodes(strXPath)
+                If IIf(blnSensitive, node.InnerText Like strValue, node.InnerText.ToLower Like strValue.ToLower) Then
+                    dgvXMLs.Rows.Add("", strFileName, node.InnerText, "OK", "")
+                    Exit Sub
+                End If
+            Next
+        Catch ex As Exception
+            dgvXMLs.Rows.Add("", strFileName, "", "ERRO", ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the file in the XML viewer, read-only, with the searched value marked.
+    ''' </summary>
+    Private Sub dgvXMLs_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+        If e.RowIndex < 0 Then Exit Sub
+        With New frmXMLViewer
+            .FilePath = dgvXMLs.Item(e.RowIndex, 1)
+            .FindString = txtValor.Text
+            .FileReadOnly = True
+            .Open()
+        End With
+    End Sub
+
     Private Sub cmdPastaProtocolos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPastaProtocolos.Click
         Me.SetFolder(txtPastaProtocolos, "Pasta onde serão aramazenados os procolos de distribuição gerados automaticamente pelo aplicativo.")
     End Sub
@@ -308,7 +342,7 @@ Public Class frmFerramentasBuscarXML
 
                     strFileSource = .Item(intX, 1)
 
-                    myParts = strFileSource.Split("\")
+                    myParts = strFileSource.Split("\"c, "/"c)
                     ' Only the file name is kept, so files with the same name from different
                     ' subfolders land on one target. Because Copy overwrites, the last one copied
                     ' wins.

@@ -32,8 +32,8 @@ Public Class GradesTests
         Selecionar(frm.grdvVariaveis, 0)
         Clicar(frm.tbGridSimples, "ED")
         FecharDialogos(Sub() Clicar(frm.tbGridSimples, "EX"))
-        Assert.Equal(0L, Consulta("SELECT count(*) FROM variaveis"))
-        Assert.Equal(0, frm.grdvVariaveis.RowCount)
+        Assert.Equal(0L, Consulta("SELECT count(*) FROM variaveis WHERE nome_variavel='serie'"))
+        Assert.Equal(Consulta("SELECT count(*) FROM variaveis"), CLng(frm.grdvVariaveis.RowCount))
         frm.Close()
     End Sub
 

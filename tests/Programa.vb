@@ -37,6 +37,14 @@ Public Module Programa
         Return intFechados
     End Function
 
+    ''' <summary>
+    ''' The main window, shown, as after the login.
+    ''' </summary>
+    Public Function Principal() As Form
+        RePro.My.MyProject.Forms.MDIMain.Show()
+        Return RePro.My.MyProject.Forms.MDIMain
+    End Function
+
     Public Function Privado(ByVal obj As Object, ByVal nome As String, ByVal ParamArray args() As Object) As Object
         Return obj.GetType.GetMethod(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(obj, args)
     End Function

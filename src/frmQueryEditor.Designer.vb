@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmManutencaoBaseDados
+Partial Class frmQueryEditor
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class frmManutencaoBaseDados
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmManutencaoBaseDados))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmQueryEditor))
         Me.stbRecordSet = New System.Windows.Forms.StatusStrip
         Me.stbRecordText = New System.Windows.Forms.ToolStripStatusLabel
         Me.MivirexSplitContainer1 = New RePro.MivirexSplitContainer

@@ -1,6 +1,6 @@
 Imports System.Data.SQLite
 
-Public Class frmManutencaoBaseDados
+Public Class frmQueryEditor
     Dim strQuery As String
     Dim objToReturn As Control
 
@@ -46,6 +46,7 @@ Public Class frmManutencaoBaseDados
             cm.CommandText = myQuery
 
             dr = cm.ExecuteReader
+            dr.Close()
             da = New SQLiteDataAdapter(myQuery, cn)
             ds = New DataSet(CStr(0))
             da.FillSchema(ds, SchemaType.Source, CStr(0))
@@ -125,7 +126,8 @@ Public Class frmManutencaoBaseDados
         Dim RetAfetado As Integer
 
         Try
-            RetAfetado = CInt(mySQLite.ExecuteReturn(Commando))
+            mySQLite.Execute(Commando)
+            RetAfetado = mySQLite.RowsAffected
             dgvResultado.DataSource = Nothing
             stbRecordText.Text = CStr(RetAfetado) & " registros afetados."
             txtMensagem.Text = "Comando executado com sucesso!" & vbCrLf & StrDup(30, "-") & vbCrLf & Commando
