@@ -26,6 +26,10 @@ Partial Class MDIMain
         Me.mnuAssinaturaLote = New System.Windows.Forms.ToolStripMenuItem("Assinatura em Lote")
         Me.mnuANSIToUTF8 = New System.Windows.Forms.ToolStripMenuItem("ANSI para UTF-8")
         Me.mnuBuscarXML = New System.Windows.Forms.ToolStripMenuItem("Buscar XML")
+        Me.mnuConfiguracoes = New System.Windows.Forms.ToolStripMenuItem("Configurações")
+        Me.mnuGatilhos = New System.Windows.Forms.ToolStripMenuItem("Gatilhos")
+        Me.mnuGatilhosMestre = New System.Windows.Forms.ToolStripMenuItem("Mestre")
+        Me.mnuGatilhosDinamicos = New System.Windows.Forms.ToolStripMenuItem("Dinâmicos")
         Me.mnuManutencao = New System.Windows.Forms.ToolStripMenuItem("Manutenção da Base de Dados")
         Me.mnuSair = New System.Windows.Forms.ToolStripMenuItem("Sair")
         Me.systrayRepro = New System.Windows.Forms.NotifyIcon(Me.components)
@@ -35,12 +39,13 @@ Partial Class MDIMain
         '
         'mnuPrincipal
         '
-        Me.mnuPrincipal.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFerramentas, Me.mnuManutencao, Me.mnuSair})
+        Me.mnuPrincipal.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFerramentas, Me.mnuGatilhos, Me.mnuManutencao, Me.mnuSair})
+        Me.mnuGatilhos.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuGatilhosMestre, Me.mnuGatilhosDinamicos})
         Me.mnuPrincipal.Name = "mnuPrincipal"
         '
         'mnuFerramentas
         '
-        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves, Me.mnuAssinaturaArquivo, Me.mnuAssinaturaLote, Me.mnuANSIToUTF8, Me.mnuBuscarXML})
+        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuConfiguracoes, Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves, Me.mnuAssinaturaArquivo, Me.mnuAssinaturaLote, Me.mnuANSIToUTF8, Me.mnuBuscarXML})
         Me.mnuFerramentas.Name = "mnuFerramentas"
         Me.mnuUsuarios.Name = "mnuUsuarios"
         Me.mnuSair.Name = "mnuSair"
@@ -78,6 +83,10 @@ Partial Class MDIMain
     Friend WithEvents mnuAssinaturaLote As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuANSIToUTF8 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuBuscarXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuConfiguracoes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGatilhos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGatilhosMestre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGatilhosDinamicos As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuManutencao As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSair As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents systrayRepro As System.Windows.Forms.NotifyIcon

@@ -11,6 +11,8 @@ Public Class MDIMain
         Dim blnTudo As Boolean = (intApenas <= 1)
         mnuUsuarios.Visible = blnTudo
         mnuManutencao.Visible = blnTudo
+        mnuConfiguracoes.Visible = blnTudo
+        mnuGatilhos.Visible = blnTudo
     End Sub
 
     Private Sub AbrirForm(ByVal frm As Form)
@@ -48,6 +50,18 @@ Public Class MDIMain
 
     Private Sub mnuSair_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSair.Click
         End
+    End Sub
+
+    Private Sub mnuConfiguracoes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuConfiguracoes.Click
+        AbrirForm(New frmFerramentasConfiguracoes)
+    End Sub
+
+    Private Sub mnuGatilhosMestre_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGatilhosMestre.Click
+        AbrirForm(New frmGatilhosMestres)
+    End Sub
+
+    Private Sub mnuGatilhosDinamicos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGatilhosDinamicos.Click
+        AbrirForm(New frmGatilhosDinamicos)
     End Sub
 
     Private Sub mnuUsuarios_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuUsuarios.Click

@@ -157,6 +157,7 @@ Public Class frmQueryEditor
     Private Sub frmQueryEditor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The grids are filled before MontaGrid applies their display options.
+        txtSQL.Text = SQLQuery
         LoadTables()
         MontaGrid(dgvResultado)
         MontaGrid(dgvTables)

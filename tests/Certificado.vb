@@ -18,12 +18,25 @@ Public Module Certificado
         If certTeste IsNot Nothing AndAlso dias = 30 Then Return certTeste
         Dim strPasta As String = Pasta()
         Dim strPfx As String = Path.Combine(strPasta, "c.pfx")
-        Executar("openssl", "req -x509 -newkey rsa:2048 -nodes -keyout k.pem -out c.pem -subj ""/CN=Empresa Teste " & dias & """ -days " & dias, strPasta)
+        Executar("openssl", "req -x509 -newkey rsa:2048 -nodes -keyout k.pem -out c.pem -subj ""/CN=Empresa Teste " & Guid.NewGuid.ToString("N").Substring(0, 8) & """ -days " & dias & " -addext keyUsage=digitalSignature", strPasta)
         Executar("openssl", "pkcs12 -export -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1 -in c.pem -inkey k.pem -out c.pfx -passout pass:teste", strPasta)
         Dim cert As New X509Certificate2(strPfx, "teste", X509KeyStorageFlags.Exportable Or X509KeyStorageFlags.PersistKeySet)
         If dias = 30 Then certTeste = cert
         Return cert
     End Function
+
+    ''' <summary>
+    ''' Puts the certificate with its private key into the current user's personal store (Mono's
+    ''' store keeps the key only when the certificate comes in through Mono.Security).
+    ''' </summary>
+    Public Sub InstalarNoRepositorio(ByVal cert As X509Certificate2)
+        Dim monoSecurity = Reflection.Assembly.Load("Mono.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756")
+        Dim monoCert As Object = Activator.CreateInstance(monoSecurity.GetType("Mono.Security.X509.X509Certificate"), cert.RawData)
+        Dim rsa As New Security.Cryptography.RSACryptoServiceProvider
+        rsa.ImportParameters(CType(cert.PrivateKey, Security.Cryptography.RSA).ExportParameters(True))
+        monoCert.RSA = rsa
+        monoSecurity.GetType("Mono.Security.X509.X509StoreManager").GetProperty("CurrentUser").GetValue(Nothing).Personal.Import(monoCert)
+    End Sub
 
     Private Sub Executar(ByVal programa As String, ByVal args As String, ByVal pasta As String)
         Dim psi As New ProcessStartInfo(programa, args) With {.WorkingDirectory = pasta, .UseShellExecute = False, .RedirectStandardError = True}

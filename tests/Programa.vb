@@ -3,10 +3,16 @@ Imports System.Linq
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Joins the program as frmSplash does: a copy of the built RePro.db3 opened as mySQLite.
+''' Joins the program as frmSplash does: a copy of the built RePro.db3 opened as mySQLite, then
+''' the client connection read from it.
 ''' </summary>
 Public Module Programa
     Private blnAberta As Boolean
+
+    ''' <summary>
+    ''' The texts of the message boxes that FecharDialogos answered last.
+    ''' </summary>
+    Public ReadOnly Mensagens As New List(Of String)
 
     Public Sub AbrirBase()
         If blnAberta Then Return
@@ -14,18 +20,24 @@ Public Module Programa
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RePro.db3"), strCopia)
         RePro.strMyDBString = "data source=" & strCopia & ";"
         RePro.mySQLite.Open(RePro.strMyDBString, "")
+        RePro.PegaConexaoCliente()
         blnAberta = True
     End Sub
 
     ''' <summary>
-    ''' Runs the action, answering each message box it opens with Yes (or OK); returns how many.
+    ''' Runs the action, answering each dialog it opens with Yes (or its first button), after typing
+    ''' texto into the dialog's first text box when given; returns how many.
     ''' </summary>
-    Public Function FecharDialogos(ByVal acao As Action) As Integer
+    Public Function FecharDialogos(ByVal acao As Action, Optional ByVal texto As String = Nothing) As Integer
         Dim intFechados As Integer
         Dim tmr As New Timer With {.Interval = 100}
+        Mensagens.Clear()
         AddHandler tmr.Tick, Sub()
                                  For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
                                      If Not frm.Modal Then Continue For
+                                     Dim campo = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                     If campo IsNot Nothing Then Mensagens.Add(CStr(campo.GetValue(frm)))
+                                     If texto IsNot Nothing Then frm.Controls.OfType(Of TextBox).First.Text = texto
                                      Dim botoes = frm.Controls.OfType(Of Button).OrderBy(Function(b) If(b.DialogResult = DialogResult.Yes, 0, 1))
                                      If botoes.Any Then botoes.First.PerformClick() Else frm.Close()
                                      intFechados += 1
