@@ -78,8 +78,8 @@ Module modFuncoes
     ''' Closes the find/replace windows of the form's editors.
     ''' </summary>
     Public Sub CloseFindReplace(ByVal Container As Control)
-        For Each ctrl As Object In Container.Controls
-            If ctrl.GetType.Name = "Scintilla" Then ctrl.FindReplace.Window.Close()
+        For Each ctrl As Control In Container.Controls
+            If TypeOf ctrl Is ScintillaNet.Scintilla Then CType(ctrl, ScintillaNet.Scintilla).FindReplace.Window.Close()
             If ctrl.Controls.Count > 0 Then CloseFindReplace(ctrl)
         Next
     End Sub
