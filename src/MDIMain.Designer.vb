@@ -30,6 +30,7 @@ Partial Class MDIMain
         Me.mnuGatilhos = New System.Windows.Forms.ToolStripMenuItem("Gatilhos")
         Me.mnuGatilhosMestre = New System.Windows.Forms.ToolStripMenuItem("Mestre")
         Me.mnuGatilhosDinamicos = New System.Windows.Forms.ToolStripMenuItem("Dinâmicos")
+        Me.mnuGatilhosTestes = New System.Windows.Forms.ToolStripMenuItem("Testes de Gatilho")
         Me.mnuManutencao = New System.Windows.Forms.ToolStripMenuItem("Manutenção da Base de Dados")
         Me.mnuSair = New System.Windows.Forms.ToolStripMenuItem("Sair")
         Me.systrayRepro = New System.Windows.Forms.NotifyIcon(Me.components)
@@ -40,7 +41,7 @@ Partial Class MDIMain
         'mnuPrincipal
         '
         Me.mnuPrincipal.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFerramentas, Me.mnuGatilhos, Me.mnuManutencao, Me.mnuSair})
-        Me.mnuGatilhos.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuGatilhosMestre, Me.mnuGatilhosDinamicos})
+        Me.mnuGatilhos.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuGatilhosMestre, Me.mnuGatilhosDinamicos, Me.mnuGatilhosTestes})
         Me.mnuPrincipal.Name = "mnuPrincipal"
         '
         'mnuFerramentas
@@ -87,6 +88,7 @@ Partial Class MDIMain
     Friend WithEvents mnuGatilhos As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGatilhosMestre As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGatilhosDinamicos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGatilhosTestes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuManutencao As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSair As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents systrayRepro As System.Windows.Forms.NotifyIcon

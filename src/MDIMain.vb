@@ -64,6 +64,10 @@ Public Class MDIMain
         AbrirForm(New frmGatilhosDinamicos)
     End Sub
 
+    Private Sub mnuGatilhosTestes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGatilhosTestes.Click
+        AbrirForm(New frmGatilhosTestes)
+    End Sub
+
     Private Sub mnuUsuarios_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuUsuarios.Click
         AbrirForm(New frmFerramentasUsuarios)
     End Sub

@@ -450,7 +450,7 @@ Partial Public Class angNFeXMLGen
 
 #Region "AKU"
 
-    Public Sub Aku(ByVal blnTeste As Started)
+    Public Sub Aku(ByVal blnTeste As Boolean)
         tgrNames_.trgMain = False
     End Sub
 #End Region

@@ -74,7 +74,7 @@ Public Class frmGatilhosTestes
                 .DBDisconnect()
 
                 'Exibe valores do debug
-                With angNFeXMLGen.OnDebug
+                With New angNFeXMLGen.OnDebug
                     txtDebugTrigger.Text = .Trigger
                     txtDebugCodErro.Text = .CodErro
                     txtDebugMensagem.Text = .Mensagem

@@ -59,10 +59,13 @@ Module modFuncoes
     End Sub
 
     ''' <summary>
-    ''' The folder as typed, without surrounding blanks or a trailing separator.
+    ''' The folder as typed, without surrounding blanks or a trailing separator; a relative one
+    ''' (e.g. "schemas") is taken beside the exe.
     ''' </summary>
     Public Function FolderPattern(ByVal Caminho As String) As String
-        Return Caminho.Trim.TrimEnd("\"c, "/"c)
+        Caminho = Caminho.Trim.TrimEnd("\"c, "/"c)
+        If Caminho <> "" AndAlso Not Path.IsPathRooted(Caminho) AndAlso Not Caminho Like "?:*" Then Caminho = strAppPath & "\" & Caminho
+        Return Caminho
     End Function
 
     ''' <summary>

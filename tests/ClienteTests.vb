@@ -54,7 +54,7 @@ Public Class ClienteTests
         frm.lblCertValidade.Text = Now.AddDays(-1).ToString
         FecharDialogos(Sub() Clicar(frm.tbPadrao, "GR"))
         Assert.Equal("Certificado já expirou!", Mensagens(0))
-        Assert.Equal("", BuscaConfig("caminhos.schemas"))
+        Assert.Equal("schemas", BuscaConfig("caminhos.schemas"))
         frm.lblCertValidade.Text = validade
         FecharDialogos(Sub() Clicar(frm.tbPadrao, "GR"))
         Assert.Equal(strPasta, BuscaConfig("caminhos.schemas"))
