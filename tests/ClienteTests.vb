@@ -95,14 +95,13 @@ Public Class ClienteTests
         SalvaConfig("conn.string", CONEXAO)
         SalvaConfig("conn.senha", cripto.Cifra("repro"))
         PegaConexaoCliente()
-        mySQLite.Execute("INSERT INTO gatilhos(nome_gatilho, tipo, descricao) VALUES('NFeStatus', 'act', 'Status'), ('NFeDados', 'act', 'Envio')")
         Principal()
         Dim frm As New frmGatilhosMestres
         frm.Show()
-        Assert.Equal(2, frm.grdvGatilhos.RowCount)
+        Assert.Equal(9, frm.grdvGatilhos.RowCount)
         frm.txtSQL.Text = "SELECT x AS ""{trigger}"" FROM (VALUES ('{NFeStatus}'), ('{NFeStatus}'), (NULL)) t(x) WHERE x IS NOT NULL"
         Clicar(frm.tbDados, "TST")
-        Dim marcados = Enumerable.Range(0, 2).ToDictionary(Function(i) CStr(frm.grdvGatilhos.Rows(i).Cells("GatilhoNome").Value),
+        Dim marcados = Enumerable.Range(0, 9).ToDictionary(Function(i) CStr(frm.grdvGatilhos.Rows(i).Cells("GatilhoNome").Value),
                                                            Function(i) CType(frm.grdvGatilhos.Rows(i).Cells("GatilhoOK").Value, Drawing.Bitmap).GetPixel(8, 8).G > 100)
         Assert.True(marcados("{NFeStatus}"))
         Assert.False(marcados("{NFeDados}"))
@@ -133,18 +132,19 @@ Public Class ClienteTests
         Clicar(frm.tbDados, "GR")
         Assert.Equal("SELECT 1", Consulta("SELECT consulta_sql FROM gatilhos WHERE nome_gatilho='itens' AND tipo='dyn'"))
 
+        Dim linha As Integer = frm.grdvGatilhosDyn.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "itens").Index
         frm.grdvGatilhosDyn.Focus()
-        frm.grdvGatilhosDyn.CurrentCell = frm.grdvGatilhosDyn.Rows(0).Cells(1)
+        frm.grdvGatilhosDyn.CurrentCell = frm.grdvGatilhosDyn.Rows(linha).Cells(1)
         Clicar(frm.tbDados, "ED")
         Assert.Equal("Itens da nota", frm.txtDescricao.Text)
         frm.txtSQL.Text = "SELECT 2"
         Clicar(frm.tbDados, "GR")
         Assert.Equal("SELECT 2", Consulta("SELECT consulta_sql FROM gatilhos WHERE nome_gatilho='itens'"))
 
-        frm.grdvGatilhosDyn.CurrentCell = frm.grdvGatilhosDyn.Rows(0).Cells(1)
+        frm.grdvGatilhosDyn.CurrentCell = frm.grdvGatilhosDyn.Rows(linha).Cells(1)
         Clicar(frm.tbDados, "ED")
         FecharDialogos(Sub() Clicar(frm.tbDados, "EX"))
-        Assert.Equal(0L, Consulta("SELECT count(*) FROM gatilhos WHERE tipo='dyn'"))
+        Assert.Equal(0L, Consulta("SELECT count(*) FROM gatilhos WHERE nome_gatilho='itens'"))
         frm.Close()
     End Sub
 

@@ -21,15 +21,16 @@ Public Class GradesTests
         Clicar(frm.tbGridSimples, "GR")
         Assert.Equal("1", Consulta("SELECT valor FROM variaveis WHERE nome_variavel='serie'"))
 
-        Selecionar(frm.grdvVariaveis, 0)
+        Dim linha As Integer = frm.grdvVariaveis.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "serie").Index
+        Selecionar(frm.grdvVariaveis, linha)
         Clicar(frm.tbGridSimples, "ED")
         Assert.Equal("Série", frm.txtDescricao.Text)
         frm.txtValor.Text = "2"
         Clicar(frm.tbGridSimples, "GR")
         Assert.Equal("2", Consulta("SELECT valor FROM variaveis WHERE nome_variavel='serie'"))
-        Assert.Equal("2", frm.grdvVariaveis(0, 1))
+        Assert.Equal("2", frm.grdvVariaveis(linha, 1))
 
-        Selecionar(frm.grdvVariaveis, 0)
+        Selecionar(frm.grdvVariaveis, linha)
         Clicar(frm.tbGridSimples, "ED")
         FecharDialogos(Sub() Clicar(frm.tbGridSimples, "EX"))
         Assert.Equal(0L, Consulta("SELECT count(*) FROM variaveis WHERE nome_variavel='serie'"))
@@ -111,16 +112,14 @@ Public Class GradesTests
     <Fact>
     Public Sub Chaves_cria_reabre_e_exclui_uma_receita()
         AbrirBase()
-        mySQLite.Execute("INSERT INTO templates(id_template, template) VALUES(7, 'NFeDados')")
-        mySQLite.Execute("INSERT INTO templates_itens(id, id_template, nome, tipo, tam) VALUES('B02', 7, 'cUF', 'N', '2'), ('B07', 7, 'nNF', 'N', '1-9'), ('B23', 7, 'cDV', 'N', '1')")
         Dim frm As New frmFerramentasChaves
         frm.Show()
         Clicar(frm.tbPadrao, "IN")
-        frm.cmbTemplate.Buscar = 7
+        frm.cmbTemplate.Buscar = 1
         frm.txtNomeChave.Text = "chave"
         frm.chkMod11.Checked = True
         frm.txtNomeElementoDV.Text = "cDV"
-        For Each item In {({"01", "B02"}), ({"02", "B07"})}
+        For Each item In {({"01", "07"}), ({"02", "13"})}
             Clicar(frm.tbDados, "IN")
             frm.txtOrdem.Text = item(0)
             frm.txtID.Text = item(1)
@@ -129,16 +128,16 @@ Public Class GradesTests
         Next
         Assert.Equal("12 Dígitos", frm.lblDigitos.Text)
         Clicar(frm.tbPadrao, "GR")
-        Assert.Equal("ScDV", Consulta("SELECT mod11 || nome_elemento_dv FROM chaves"))
-        Assert.Equal("nNF:000000000", Consulta("SELECT nome || ':' || mascara FROM chaves_itens WHERE ordem='02'"))
+        Assert.Equal("ScDV", Consulta("SELECT mod11 || nome_elemento_dv FROM chaves WHERE nome_chave='chave'"))
+        Assert.Equal("nNF:000000000", Consulta("SELECT nome || ':' || mascara FROM chaves_itens WHERE ordem='02' AND id_chave=(SELECT id_chave FROM chaves WHERE nome_chave='chave')"))
 
-        Selecionar(frm.dgvChaves, 0)
+        Selecionar(frm.dgvChaves, frm.dgvChaves.RowCount - 1)
         Clicar(frm.tbPadrao, "ED")
         Assert.Equal(2, frm.dgvChavesItens.RowCount)
         Assert.Equal("cUF", frm.dgvChavesItens(0, 2))
         FecharDialogos(Sub() Clicar(frm.tbPadrao, "EX"))
-        Assert.Equal(0L, Consulta("SELECT count(*) FROM chaves_itens"))
-        Assert.Equal(0L, Consulta("SELECT count(*) FROM chaves"))
+        Assert.Equal(18L, Consulta("SELECT count(*) FROM chaves_itens"))
+        Assert.Equal(0L, Consulta("SELECT count(*) FROM chaves WHERE nome_chave='chave'"))
         frm.Close()
     End Sub
 

@@ -41,6 +41,7 @@ Public Class MotorTests
         strRepositorio = Pasta()
         SalvaConfig("caminhos.repositorio", strRepositorio)
         SalvaConfig("caminhos.protocolos", Pasta())
+        SalvaConfig("caminhos.schemas", "schemas")
         PegaConexaoCliente()
         If Not blnGatilhos Then mySQLite.Execute(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Gatilhos.sql")))
         blnGatilhos = True
@@ -60,7 +61,9 @@ Public Class MotorTests
     End Sub
 
     Private Function Arquivos(ByVal padrao As String) As String()
-        Return Directory.GetFiles(Path.Combine(strRepositorio, Format(Now, "yyyyMM")), padrao).OrderBy(Function(a) a).ToArray
+        Dim strPasta As String = Path.Combine(strRepositorio, Format(Now, "yyyyMM"))
+        If Not Directory.Exists(strPasta) Then Return {}
+        Return Directory.GetFiles(strPasta, padrao).OrderBy(Function(a) a).ToArray
     End Function
 
     Private Function Carregar(ByVal arquivo As String) As XmlDocument
@@ -120,5 +123,68 @@ Public Class MotorTests
         Assert.Equal("XML gerado com sucesso, porém não enviado.", frm.txtDebugMensagem.Text)
         Assert.Contains("<enviNFe", frm.txtDebugXMLAtual.Text)
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NFe_recusada_pelo_schema_roda_on_validate_error_com_repro_if()
+        Dim frm = Preparar("UPDATE nfe SET dest_nome = 'X' WHERE numero = 101; UPDATE nfe SET situacao = 'A' WHERE numero = 102;")
+        Processar(frm, atualizar:=True)
+        Assert.Empty(Arquivos("*-nfe.xml"))
+        Assert.Equal("E|6|Erro ao validar o XML [NFeDados]|X|schema", ClienteValor("SELECT situacao || '|' || erro_cod || '|' || erro_msg || '|' || xpath || '|' || ramo FROM nfe WHERE numero = 101"))
+        Assert.Equal("6", frm.txtDebugCodErro.Text)
+        Assert.Contains("xNome", frm.txtDebugExMensagem.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Cancelamento_inutilizacao_evento_e_consultas_montam_pedidos_validos()
+        Const CHAVE As String = "35261211222333000181550010000001011000007077"
+        Dim frm = Preparar("UPDATE nfe SET situacao = 'A'; INSERT INTO pedidos VALUES ('{NFeCancela}', '" & CHAVE & "', '135260000000001', NULL, NULL), " &
+                           "('{NFeInutiliza}', '', NULL, NULL, 201), ('{NFeRecepcaoEvento}', '" & CHAVE & "', NULL, NULL, NULL), ('{NFeStatus}', '', NULL, NULL, NULL), " &
+                           "('{NFeConsultaChave}', '" & CHAVE & "', NULL, NULL, NULL), ('{NFeConsultaCadastro}', '99888777000166', NULL, NULL, NULL);")
+        Processar(frm)
+        Dim pedidos As New Dictionary(Of String, String) From {
+            {CHAVE & "-ped-can.xml", "cancNFe_v2.00.xsd"}, {"3526112223330001815500100000020100000020 5".Replace(" ", "") & "-ped-inu.xml", "inutNFe_v2.00.xsd"},
+            {CHAVE & "-cce.xml", "CCe_v1.00.xsd"}, {CHAVE & "-env-lot-cce.xml", "envCCe_v1.00.xsd"}, {CHAVE & "-ped-sit.xml", "consSitNFe_v2.00.xsd"},
+            {"99888777000166-cons-cad.xml", "consCad_v2.00.xsd"}, {Arquivos("*-ped-sta.xml").Single, "consStatServ_v2.00.xsd"}}
+        For Each pedido In pedidos
+            Dim arquivo As String = Path.Combine(strRepositorio, Format(Now, "yyyyMM"), pedido.Key)
+            Assert.True(Valido(arquivo, pedido.Value), pedido.Key & ": " & ValidaXML.Err.Full)
+            If pedido.Key Like "*-ped-can.xml" OrElse pedido.Key Like "*-ped-inu.xml" OrElse pedido.Key Like "*-cce.xml" Then Assert.True(Assinado(Carregar(arquivo)), pedido.Key)
+        Next
+        Assert.Equal("ID110110" & CHAVE & "01", Carregar(Arquivos("*-env-lot-cce.xml").Single).GetElementsByTagName("infEvento")(0).Attributes("Id").Value)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Em_producao_emitente_nao_registrado_e_recusado_e_nada_e_enviado()
+        Dim frm = Preparar("UPDATE nfe SET tpamb = 1 WHERE numero = 101; UPDATE nfe SET situacao = 'A' WHERE numero = 102;")
+        frm.cmbAmbiente.Buscar = "1"
+        Processar(frm, enviar:=True, atualizar:=True)
+        Assert.Equal("X|3.2|O RePro não está registrado para emitente [11222333000181].", ClienteValor("SELECT situacao || '|' || erro_cod || '|' || erro_msg FROM nfe WHERE numero = 101"))
+        Assert.Empty(Arquivos("*-rec.xml"))
+        Assert.Equal("3.2", frm.txtDebugCodErro.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Regras_modulo11_repro_if_e_tokens_do_SQL_pos_gatilho()
+        AbrirBase()
+        Dim mod11 = GetType(angNFeXMLGen).GetMethod("CalculaModulo11", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Assert.Equal("6", mod11.Invoke(Nothing, {"123"}))
+        Assert.Equal("0", mod11.Invoke(Nothing, {"0"}))
+
+        Dim motor As New angNFeXMLGen With {.ExecRotinas = False}
+        motor.LoadConfigsFunctions()
+        Privado(motor, "ReproIF", "UPDATE a repro.if(1 > 2) UPDATE b repro.if('x' = 'x') UPDATE c repro.if(else) UPDATE d", "teste")
+        Dim dmls As String = GetType(angNFeXMLGen).GetField("strTriggerDMLs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(motor)
+        Assert.Equal({"UPDATE a", "UPDATE c"}, dmls.Split({vbNewLine}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim))
+        Dim erro = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Privado(motor, "ReproIF", "x repro.if(else) y", "teste"))
+        Assert.Contains("repro.if(else) não pode vir antes", erro.InnerException.Message)
+
+        GetType(angNFeXMLGen).GetField("protXML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, "<nfeProc/>")
+        Dim xml As String = "<NFe xmlns=""http://www.portalfiscal.inf.br/nfe""><infNFe Id=""NFe1""><x>d'a</x></infNFe></NFe>"
+        Assert.Equal("A='" & xml.Replace("'", "''") & "' B='NFe1' C='d''a' D='<nfeProc/>' E='{ComandoNaoListado:foo}' F='{XPathNotFound:/NFe/y}'",
+                     Privado(motor, "XMLtoSQL", "A='{xml}' B='{/NFe/infNFe/@Id}' C='{/NFe/infNFe/x}' D='{protocolo}' E='{foo}' F='{/NFe/y}'", xml))
     End Sub
 End Class
