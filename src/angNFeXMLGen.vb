@@ -19,7 +19,7 @@ Partial Public Class angNFeXMLGen
     Private Shared blnDebugMode As Boolean
     Private Shared blnExecAtualizacao As Boolean
     Private Shared blnSilentModeError As Boolean
-    Private blnSendWS As Boolean
+    Private Shared blnSendWS As Boolean
     Private myXml As angXML
     Private Shared protXML As String
 

@@ -1,8 +1,8 @@
 -- The triggers of the engine's tests (RePro.db3): the client's SQL of each job and its phase SQL.
-INSERT INTO variaveis VALUES ('numero', '0', 'Número da NF-e', 'STR', ''), ('chave', '', 'Chave da NF-e', 'STR', '');
-UPDATE gatilhos SET consulta_sql = 'SELECT gatilho AS "{trigger}", numero AS "{@numero}", chave AS "{@chave}" FROM (
-  SELECT ''{NFeDados}'' AS gatilho, numero, '''' AS chave FROM nfe WHERE situacao = ''P''
-  UNION ALL SELECT gatilho, numero, chave FROM pedidos) t ORDER BY numero, gatilho' WHERE nome_gatilho = 'MainTrigger';
+INSERT INTO variaveis VALUES ('numero', '0', 'Número da NF-e', 'STR', ''), ('chave', '', 'Chave da NF-e', 'STR', ''), ('recibo', '', 'Recibo do lote', 'STR', '');
+UPDATE gatilhos SET consulta_sql = 'SELECT gatilho AS "{trigger}", numero AS "{@numero}", chave AS "{@chave}", recibo AS "{@recibo}" FROM (
+  SELECT ''{NFeDados}'' AS gatilho, numero, '''' AS chave, '''' AS recibo FROM nfe WHERE situacao = ''P''
+  UNION ALL SELECT gatilho, numero, chave, recibo FROM pedidos) t ORDER BY numero, gatilho' WHERE nome_gatilho = 'MainTrigger';
 UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/NFe}", ''http://www.portalfiscal.inf.br/nfe'' AS "{/NFe/xmlns}", '''' AS "{/NFe/infNFe}",
   ''2.00'' AS "{/NFe/infNFe/versao}", ''NFe{?ChaveNFe?}'' AS "{/NFe/infNFe/Id}", '''' AS "{/NFe/infNFe/ide}",
   35 AS "{/NFe/infNFe/ide/cUF}", n.numero * 7 AS "{/NFe/infNFe/ide/cNF}", ''Venda de mercadoria'' AS "{/NFe/infNFe/ide/natOp}",
@@ -25,6 +25,7 @@ UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/NFe}", ''http://www.portal
 repro.if(''{err.cod}'' = ''6'') UPDATE nfe SET ramo = ''schema'' WHERE numero = {@numero}
 repro.if(else) UPDATE nfe SET ramo = ''outro'' WHERE numero = {@numero}',
   on_send = 'UPDATE nfe SET situacao = ''S'' WHERE numero = {@numero}',
+  on_receive = 'UPDATE nfe SET recibo = ''{/retEnviNFe/infRec/nRec}'' WHERE numero = {@numero}',
   on_send_error = 'UPDATE nfe SET situacao = ''X'', erro_cod = ''{err.cod}'', erro_msg = ''{err.det}'' WHERE numero = {@numero}'
   WHERE nome_gatilho = 'NFeDados';
 INSERT INTO gatilhos (nome_gatilho, tipo, descricao, consulta_sql) VALUES ('NFeItens', 'dyn', 'Itens da NF-e',
@@ -35,7 +36,8 @@ INSERT INTO gatilhos (nome_gatilho, tipo, descricao, consulta_sql) VALUES ('NFeI
 UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/cancNFe}", ''http://www.portalfiscal.inf.br/nfe'' AS "{/cancNFe/xmlns}", ''2.00'' AS "{/cancNFe/versao}",
   '''' AS "{/cancNFe/infCanc}", ''ID'' || chave AS "{/cancNFe/infCanc/Id}", 2 AS "{/cancNFe/infCanc/tpAmb}", ''CANCELAR'' AS "{/cancNFe/infCanc/xServ}",
   chave AS "{/cancNFe/infCanc/chNFe}", protocolo AS "{/cancNFe/infCanc/nProt}", ''Pedido cancelado pelo cliente'' AS "{/cancNFe/infCanc/xJust}"
-  FROM pedidos WHERE gatilho = ''{NFeCancela}'' AND chave = ''{@chave}''' WHERE nome_gatilho = 'NFeCancela';
+  FROM pedidos WHERE gatilho = ''{NFeCancela}'' AND chave = ''{@chave}''',
+  on_receive = 'UPDATE pedidos SET retorno = ''{/retCancNFe/infCanc/cStat}'' WHERE chave = ''{@chave}''' WHERE nome_gatilho = 'NFeCancela';
 UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/inutNFe}", ''http://www.portalfiscal.inf.br/nfe'' AS "{/inutNFe/xmlns}", ''2.00'' AS "{/inutNFe/versao}",
   '''' AS "{/inutNFe/infInut}", ''ID{?IdInut?}'' AS "{/inutNFe/infInut/Id}", 2 AS "{/inutNFe/infInut/tpAmb}", ''INUTILIZAR'' AS "{/inutNFe/infInut/xServ}",
   35 AS "{/inutNFe/infInut/cUF}", 26 AS "{/inutNFe/infInut/ano}", ''11222333000181'' AS "{/inutNFe/infInut/CNPJ}", 55 AS "{/inutNFe/infInut/mod}",
@@ -49,10 +51,18 @@ UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/evento}", ''http://www.por
   ''Corrige o endereco do destinatario'' AS "{/evento/infEvento/detEvento/xCorrecao}", ''A Carta de Correcao e disciplinada pelo Ajuste SINIEF'' AS "{/evento/infEvento/detEvento/xCondUso}"
   FROM pedidos WHERE gatilho = ''{NFeRecepcaoEvento}'' AND chave = ''{@chave}''' WHERE nome_gatilho = 'NFeRecepcaoEvento';
 UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/consStatServ}", ''http://www.portalfiscal.inf.br/nfe'' AS "{/consStatServ/xmlns}", ''2.00'' AS "{/consStatServ/versao}",
-  2 AS "{/consStatServ/tpAmb}", 35 AS "{/consStatServ/cUF}", ''STATUS'' AS "{/consStatServ/xServ}" FROM pedidos WHERE gatilho = ''{NFeStatus}''' WHERE nome_gatilho = 'NFeStatus';
+  2 AS "{/consStatServ/tpAmb}", 35 AS "{/consStatServ/cUF}", ''STATUS'' AS "{/consStatServ/xServ}" FROM pedidos WHERE gatilho = ''{NFeStatus}''',
+  on_receive = 'INSERT INTO pedidos (gatilho, retorno) VALUES (''status'', ''{/retConsStatServ/cStat}'')' WHERE nome_gatilho = 'NFeStatus';
 UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/consSitNFe}", ''http://www.portalfiscal.inf.br/nfe'' AS "{/consSitNFe/xmlns}", ''2.00'' AS "{/consSitNFe/versao}",
   2 AS "{/consSitNFe/tpAmb}", ''CONSULTAR'' AS "{/consSitNFe/xServ}", chave AS "{/consSitNFe/chNFe}"
-  FROM pedidos WHERE gatilho = ''{NFeConsultaChave}'' AND chave = ''{@chave}''' WHERE nome_gatilho = 'NFeConsultaChave';
+  FROM pedidos WHERE gatilho IN (''{NFeConsultaChave}'', ''{NFeConsultaChaveExterna}'') AND chave = ''{@chave}''',
+  on_receive = 'UPDATE pedidos SET retorno = ''{/retConsSitNFe/cStat}'' WHERE chave = ''{@chave}''' WHERE nome_gatilho IN ('NFeConsultaChave', 'NFeConsultaChaveExterna');
 UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/ConsCad}", ''http://www.portalfiscal.inf.br/nfe'' AS "{/ConsCad/xmlns}", ''2.00'' AS "{/ConsCad/versao}",
-  '''' AS "{/ConsCad/infCons}", ''CONS-CAD'' AS "{/ConsCad/infCons/xServ}", ''SP'' AS "{/ConsCad/infCons/UF}", chave AS "{/ConsCad/infCons/CNPJ}"
-  FROM pedidos WHERE gatilho = ''{NFeConsultaCadastro}'' AND chave = ''{@chave}''' WHERE nome_gatilho = 'NFeConsultaCadastro';
+  '''' AS "{/ConsCad/infCons}", ''CONS-CAD'' AS "{/ConsCad/infCons/xServ}", uf AS "{/ConsCad/infCons/UF}", chave AS "{/ConsCad/infCons/CNPJ}"
+  FROM pedidos WHERE gatilho = ''{NFeConsultaCadastro}'' AND chave = ''{@chave}''',
+  on_receive = 'UPDATE pedidos SET retorno = ''{/retConsCad/infCons/cStat}'' WHERE chave = ''{@chave}''',
+  on_send_error = 'UPDATE pedidos SET retorno = ''{err.cod}|{err.det}'' WHERE chave = ''{@chave}''' WHERE nome_gatilho = 'NFeConsultaCadastro';
+UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/consReciNFe}", ''http://www.portalfiscal.inf.br/nfe'' AS "{/consReciNFe/xmlns}", ''2.00'' AS "{/consReciNFe/versao}",
+  2 AS "{/consReciNFe/tpAmb}", recibo AS "{/consReciNFe/nRec}" FROM pedidos WHERE gatilho = ''{NFeConsulta}'' AND recibo = ''{@recibo}''',
+  on_receive = 'UPDATE nfe SET situacao = ''{/retConsReciNFe/protNFe/infProt/cStat}'', chave = ''{/retConsReciNFe/protNFe/infProt/chNFe}'', protocolo = ''{protocolo}'' WHERE recibo = ''{@recibo}''' WHERE nome_gatilho = 'NFeConsulta';
+UPDATE gatilhos SET on_receive = 'UPDATE pedidos SET retorno = ''{/retEnvEvento/retEvento/infEvento/cStat}'' WHERE chave = ''{@chave}''' WHERE nome_gatilho = 'NFeRecepcaoEvento';

@@ -9,6 +9,7 @@ Imports RePro
 Public Class MotorTests
     Private Shared blnGatilhos As Boolean
     Private strRepositorio As String
+    Private strProtocolos As String
 
     Private Sub Cliente(ByVal sql As String)
         Dim cn As New ADODB.Connection
@@ -31,7 +32,7 @@ Public Class MotorTests
     ''' Client tables and triggers in place, the test certificate chosen, Gatilhos Testes open with
     ''' its settings loaded.
     ''' </summary>
-    Private Function Preparar(Optional ByVal pedidos As String = "") As frmGatilhosTestes
+    Private Function Preparar(Optional ByVal pedidos As String = "", Optional ByVal servicos As String = "http://127.0.0.1:8085/") As frmGatilhosTestes
         AbrirBase()
         Dim cert = CertificadoTeste()
         InstalarNoRepositorio(cert)
@@ -40,11 +41,17 @@ Public Class MotorTests
         SalvaConfig("certificado.nome", cert.Subject)
         strRepositorio = Pasta()
         SalvaConfig("caminhos.repositorio", strRepositorio)
-        SalvaConfig("caminhos.protocolos", Pasta())
+        strProtocolos = Pasta()
+        SalvaConfig("caminhos.protocolos", strProtocolos)
         SalvaConfig("caminhos.schemas", "schemas")
         PegaConexaoCliente()
         If Not blnGatilhos Then mySQLite.Execute(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Gatilhos.sql")))
         blnGatilhos = True
+        Dim ws As New XmlDocument
+        ws.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebServices.xml"))
+        For Each item As XmlElement In ws.GetElementsByTagName("ws")
+            mySQLite.Execute("INSERT OR REPLACE INTO webservices VALUES(@p0, @p1, @p2, @p3)", item.GetAttribute("cod_uf"), item.GetAttribute("tp_amb"), item.GetAttribute("servico"), item.GetAttribute("url").Replace("http://127.0.0.1:8085/", servicos))
+        Next
         Cliente(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Cliente.sql")) & pedidos)
         Dim frm As New frmGatilhosTestes
         frm.MdiParent = Principal()
@@ -60,8 +67,8 @@ Public Class MotorTests
         FecharDialogos(Sub() frm.cmdIniciaProcesso.PerformClick())
     End Sub
 
-    Private Function Arquivos(ByVal padrao As String) As String()
-        Dim strPasta As String = Path.Combine(strRepositorio, Format(Now, "yyyyMM"))
+    Private Function Arquivos(ByVal padrao As String, Optional ByVal pasta As String = Nothing) As String()
+        Dim strPasta As String = Path.Combine(If(pasta, strRepositorio), Format(Now, "yyyyMM"))
         If Not Directory.Exists(strPasta) Then Return {}
         Return Directory.GetFiles(strPasta, padrao).OrderBy(Function(a) a).ToArray
     End Function
@@ -186,5 +193,124 @@ Public Class MotorTests
         Dim xml As String = "<NFe xmlns=""http://www.portalfiscal.inf.br/nfe""><infNFe Id=""NFe1""><x>d'a</x></infNFe></NFe>"
         Assert.Equal("A='" & xml.Replace("'", "''") & "' B='NFe1' C='d''a' D='<nfeProc/>' E='{ComandoNaoListado:foo}' F='{XPathNotFound:/NFe/y}'",
                      Privado(motor, "XMLtoSQL", "A='{xml}' B='{/NFe/infNFe/@Id}' C='{/NFe/infNFe/x}' D='{protocolo}' E='{foo}' F='{/NFe/y}'", xml))
+    End Sub
+
+    ''' <summary>
+    ''' The two NF-e, under numbers of their own, sent to the stand-in and their receipts queried:
+    ''' their keys, authorised.
+    ''' </summary>
+    Private Function Autorizar(ByVal frm As frmGatilhosTestes) As String()
+        Dim d As Integer = New Random().Next(1, 9000) * 1000
+        Cliente("UPDATE nfe SET numero = numero + " & d & "; UPDATE nfe_itens SET numero = numero + " & d & ";")
+        Processar(frm, enviar:=True, atualizar:=True)
+        Cliente("INSERT INTO pedidos (gatilho, recibo, numero) SELECT '{NFeConsulta}', recibo, numero FROM nfe WHERE recibo IS NOT NULL")
+        Processar(frm, enviar:=True, atualizar:=True)
+        Cliente("DELETE FROM pedidos")
+        Return ClienteValor("SELECT string_agg(chave, ',' ORDER BY numero) FROM nfe").Split(","c)
+    End Function
+
+    <Fact>
+    Public Sub Status_SEFAZ_e_NFeStatus_recebem_107_do_substituto()
+        Dim frm = Preparar("UPDATE nfe SET situacao = 'A'; INSERT INTO pedidos (gatilho) VALUES ('{NFeStatus}');")
+        FecharDialogos(Sub() frm.cmdConsultarStatusSefaz.PerformClick())
+        Assert.Contains("<cStat>107</cStat>", frm.txtDebugXMLAtual.Text)
+        Processar(frm, enviar:=True, atualizar:=True)
+        Assert.Equal(2, Arquivos("*-sta.xml").Length)
+        Assert.Single(Arquivos("*-ped-sta.xml"))
+        Assert.Equal("107", ClienteValor("SELECT retorno FROM pedidos WHERE gatilho = 'status'"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NFeDados_enviado_e_consulta_do_recibo_gravam_recibos_e_procNFe()
+        Dim frm = Preparar()
+        Dim chaves = Autorizar(frm)
+        Dim recibos = ClienteValor("SELECT string_agg(recibo, ',' ORDER BY numero) FROM nfe").Split(","c)
+        For Each lote In Arquivos("*-env-lot.xml")
+            Dim rec As String = lote.Replace("-env-lot.xml", "-rec.xml")
+            Assert.Contains(Carregar(rec).GetElementsByTagName("nRec")(0).InnerText, recibos)
+        Next
+        For i As Integer = 0 To 1
+            Assert.Single(Arquivos(recibos(i) & "-ped-rec.xml"))
+            Assert.Single(Arquivos(recibos(i) & "-pro-rec.xml"))
+        Next
+        Assert.Equal("100,100", ClienteValor("SELECT string_agg(situacao, ',') FROM nfe"))
+        For Each strPasta In {strRepositorio, strProtocolos}
+            Dim procs = Arquivos("*_v2.00_procNFe.xml", strPasta)
+            Assert.Equal(2, procs.Length)
+            Dim proc = Carregar(procs(0))
+            Assert.Equal("nfeProc", proc.DocumentElement.Name)
+            Assert.Contains(proc.GetElementsByTagName("chNFe")(0).InnerText, chaves)
+            Assert.Equal("NFe" & proc.GetElementsByTagName("chNFe")(0).InnerText, proc.GetElementsByTagName("infNFe")(0).Attributes("Id").Value)
+            Assert.True(Assinado(proc))
+        Next
+        Assert.StartsWith("<?xml", ClienteValor("SELECT protocolo FROM nfe LIMIT 1"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Consulta_por_chave_autorizada_e_desconhecida_e_consulta_externa()
+        Dim frm = Preparar()
+        Dim chaves = Autorizar(frm)
+        Const DESCONHECIDA As String = "35261299999999999999550010000009991000000001"
+        Cliente("INSERT INTO pedidos (gatilho, chave) VALUES ('{NFeConsultaChave}', '" & chaves(0) & "'), ('{NFeConsultaChave}', '" & DESCONHECIDA & "'), ('{NFeConsultaChaveExterna}', '" & chaves(1) & "')")
+        Processar(frm, enviar:=True, atualizar:=True)
+        Assert.Equal("100", ClienteValor("SELECT retorno FROM pedidos WHERE chave = '" & chaves(0) & "'"))
+        Assert.Equal("217", ClienteValor("SELECT retorno FROM pedidos WHERE chave = '" & DESCONHECIDA & "'"))
+        Assert.Equal("100", Carregar(Arquivos(chaves(0) & "-sit.xml").Single).GetElementsByTagName("cStat")(0).InnerText)
+        Assert.Single(Arquivos(DESCONHECIDA & "-sit.xml"))
+        Assert.Single(Arquivos(chaves(1) & "-ped-sit.xml"))
+        Assert.Empty(Arquivos(chaves(1) & "-sit.xml"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Cancelamento_inutilizacao_evento_e_cadastro_gravam_seus_retornos()
+        Dim frm = Preparar()
+        Dim chaves = Autorizar(frm)
+        Dim nProt As String = ClienteValor("SELECT substring(protocolo from '<nProt>([0-9]+)</nProt>') FROM nfe WHERE chave = '" & chaves(0) & "'")
+        Cliente("INSERT INTO pedidos (gatilho, chave, protocolo, numero, uf) VALUES ('{NFeCancela}', '" & chaves(0) & "', '" & nProt & "', NULL, 'SP'), " &
+                "('{NFeInutiliza}', '', NULL, 300, 'SP'), ('{NFeRecepcaoEvento}', '" & chaves(1) & "', NULL, NULL, 'SP'), " &
+                "('{NFeConsultaCadastro}', '99888777000166', NULL, NULL, 'SP'), ('{NFeConsultaCadastro}', '11111111111111', NULL, NULL, 'RJ')")
+        Processar(frm, enviar:=True, atualizar:=True)
+        Assert.Equal("101", ClienteValor("SELECT retorno FROM pedidos WHERE gatilho = '{NFeCancela}'"))
+        Assert.Equal("cancNFe", Carregar(Arquivos("*_v2.00_procCancNFe.xml").Single).DocumentElement.FirstChild.Name)
+        Assert.Single(Arquivos("*_v2.00_procCancNFe.xml", strProtocolos))
+        Assert.Single(Arquivos("35261122233300018155001000000300000000304-inu.xml"))
+        Assert.Equal("inutNFe", Carregar(Arquivos("*_v2.00_procInutNFe.xml").Single).DocumentElement.FirstChild.Name)
+        Assert.Equal("135", ClienteValor("SELECT retorno FROM pedidos WHERE gatilho = '{NFeRecepcaoEvento}'"))
+        Assert.Single(Arquivos(chaves(1) & "-ret-env-ev.xml"))
+        Assert.Equal("evento", Carregar(Arquivos("*_v1.00_procCCeNFe.xml").Single).DocumentElement.FirstChild.Name)
+        Assert.Equal("111", ClienteValor("SELECT retorno FROM pedidos WHERE chave = '99888777000166'"))
+        Assert.Equal("Cliente Um Ltda", Carregar(Arquivos("99888777000166-ret-cons-cad.xml").Single).GetElementsByTagName("xNome")(0).InnerText)
+        Assert.Equal("3.99|A UF de consulta não possui Webservice (NfeConsultaCadastro)", ClienteValor("SELECT retorno FROM pedidos WHERE chave = '11111111111111'"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Sem_o_substituto_o_envio_cai_em_on_send_error()
+        Dim frm = Preparar("UPDATE nfe SET situacao = 'A' WHERE numero = 102;", "http://127.0.0.1:9/")
+        Processar(frm, enviar:=True, atualizar:=True)
+        Assert.Equal("X|3", ClienteValor("SELECT situacao || '|' || erro_cod FROM nfe WHERE numero = 101"))
+        Assert.StartsWith("Erro no webservice [NfeRecepcao]", ClienteValor("SELECT erro_msg FROM nfe WHERE numero = 101"))
+        Assert.Empty(Arquivos("*-rec.xml"))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Iniciar_loopings_roda_o_motor_as_vezes_pedidas()
+        Dim frm = Preparar("UPDATE nfe SET situacao = 'A'; INSERT INTO pedidos (gatilho) VALUES ('{NFeStatus}');")
+        SalvaConfig("nfe.timer", "100")
+        frm.txtTimerQtde.Text = "3"
+        frm.chkEnviarSEFAZ.Checked = True
+        frm.chkExecutaAtualizacoes.Checked = True
+        frm.cmdIniciaTimer.PerformClick()
+        Dim limite As Date = Now.AddSeconds(60)
+        While Not frm.lblStatus.Text.StartsWith("Total de loopings atingido") AndAlso Now < limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.Equal("3", ClienteValor("SELECT count(*) FROM pedidos WHERE gatilho = 'status'"))
+        frm.Close()
     End Sub
 End Class
