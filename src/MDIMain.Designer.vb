@@ -26,6 +26,8 @@ Partial Class MDIMain
         Me.mnuAssinaturaLote = New System.Windows.Forms.ToolStripMenuItem("Assinatura em Lote")
         Me.mnuANSIToUTF8 = New System.Windows.Forms.ToolStripMenuItem("ANSI para UTF-8")
         Me.mnuBuscarXML = New System.Windows.Forms.ToolStripMenuItem("Buscar XML")
+        Me.mnuDANFEHomologar = New System.Windows.Forms.ToolStripMenuItem("Homologar DANFE")
+        Me.mnuDANFEVisualizar = New System.Windows.Forms.ToolStripMenuItem("Visualizar DANFE")
         Me.mnuConfiguracoes = New System.Windows.Forms.ToolStripMenuItem("Configurações")
         Me.mnuGatilhos = New System.Windows.Forms.ToolStripMenuItem("Gatilhos")
         Me.mnuGatilhosMestre = New System.Windows.Forms.ToolStripMenuItem("Mestre")
@@ -46,7 +48,7 @@ Partial Class MDIMain
         '
         'mnuFerramentas
         '
-        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuConfiguracoes, Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves, Me.mnuAssinaturaArquivo, Me.mnuAssinaturaLote, Me.mnuANSIToUTF8, Me.mnuBuscarXML})
+        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuConfiguracoes, Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves, Me.mnuAssinaturaArquivo, Me.mnuAssinaturaLote, Me.mnuANSIToUTF8, Me.mnuBuscarXML, Me.mnuDANFEHomologar, Me.mnuDANFEVisualizar})
         Me.mnuFerramentas.Name = "mnuFerramentas"
         Me.mnuUsuarios.Name = "mnuUsuarios"
         Me.mnuSair.Name = "mnuSair"
@@ -84,6 +86,8 @@ Partial Class MDIMain
     Friend WithEvents mnuAssinaturaLote As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuANSIToUTF8 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuBuscarXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDANFEHomologar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDANFEVisualizar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuConfiguracoes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGatilhos As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGatilhosMestre As System.Windows.Forms.ToolStripMenuItem

@@ -104,6 +104,14 @@ Public Class MDIMain
         AbrirForm(New frmFerramentasBuscarXML)
     End Sub
 
+    Private Sub mnuDANFEHomologar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDANFEHomologar.Click
+        AbrirForm(New frmFerramentasDANFEHomologar)
+    End Sub
+
+    Private Sub mnuDANFEVisualizar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDANFEVisualizar.Click
+        AbrirForm(New frmFerramentasDANFEVisualizar)
+    End Sub
+
     Private Sub mnuManutencao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuManutencao.Click
         AbrirForm(New frmQueryEditor)
     End Sub

@@ -261,3 +261,4 @@ INSERT INTO gatilhos (nome_gatilho, tipo, descricao, embedding) VALUES ('NFeInut
 INSERT INTO gatilhos (nome_gatilho, tipo, descricao, embedding) VALUES ('NFeStatus', 'act', 'NFeStatus', NULL);
 INSERT INTO gatilhos (nome_gatilho, tipo, descricao, embedding) VALUES ('NFeRecepcaoEvento', 'act', 'NFeRecepcaoEvento', '<?xml version="1.0" encoding="UTF-8"?><envEvento xmlns="http://www.portalfiscal.inf.br/nfe" versao="1.00"><idLote>{@idLote}</idLote>{!xml.embutir!}</envEvento>');
 INSERT INTO gatilhos (nome_gatilho, tipo, descricao, embedding) VALUES ('NFeConsultaCadastro', 'act', 'NFeConsultaCadastro', NULL);
+INSERT INTO gatilhos (nome_gatilho, tipo, descricao, embedding) VALUES ('EnviarEmail', 'act', 'EnviarEmail', NULL);

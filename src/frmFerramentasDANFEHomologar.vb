@@ -228,6 +228,13 @@ Public Class frmFerramentasDANFEHomologar
     End Sub
 
     ''' <summary>
+    ''' Adds one finding to the findings grid.
+    ''' </summary>
+    Private Sub LancarOcorrencia(ByVal strOcorrencia As String)
+        dgvOcorrencias.Rows.Add(strOcorrencia)
+    End Sub
+
+    ''' <summary>
     ''' Returns False, the default, when no report object has exactly this name.
     ''' </summary>
     Private Function BuscarObjectName(ByVal strObjectname As String) As Boolean

@@ -38,14 +38,19 @@ Public Module Certificado
         monoSecurity.GetType("Mono.Security.X509.X509StoreManager").GetProperty("CurrentUser").GetValue(Nothing).Personal.Import(monoCert)
     End Sub
 
-    Private Sub Executar(ByVal programa As String, ByVal args As String, ByVal pasta As String)
-        Dim psi As New ProcessStartInfo(programa, args) With {.WorkingDirectory = pasta, .UseShellExecute = False, .RedirectStandardError = True}
+    ''' <summary>
+    ''' Runs the program in the folder and returns what it writes.
+    ''' </summary>
+    Public Function Executar(ByVal programa As String, ByVal args As String, ByVal pasta As String) As String
+        Dim psi As New ProcessStartInfo(programa, args) With {.WorkingDirectory = pasta, .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True}
         Using p As Process = Process.Start(psi)
+            Dim saida = p.StandardOutput.ReadToEndAsync()
             p.StandardError.ReadToEnd()
             p.WaitForExit()
             If p.ExitCode <> 0 Then Throw New Exception(programa & " " & args)
+            Return saida.Result
         End Using
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Writes an NFe whose infNFe is signed (enveloped signature, certificate in KeyInfo).

@@ -98,10 +98,10 @@ Public Class ClienteTests
         Principal()
         Dim frm As New frmGatilhosMestres
         frm.Show()
-        Assert.Equal(9, frm.grdvGatilhos.RowCount)
+        Assert.Equal(10, frm.grdvGatilhos.RowCount)
         frm.txtSQL.Text = "SELECT x AS ""{trigger}"" FROM (VALUES ('{NFeStatus}'), ('{NFeStatus}'), (NULL)) t(x) WHERE x IS NOT NULL"
         Clicar(frm.tbDados, "TST")
-        Dim marcados = Enumerable.Range(0, 9).ToDictionary(Function(i) CStr(frm.grdvGatilhos.Rows(i).Cells("GatilhoNome").Value),
+        Dim marcados = Enumerable.Range(0, 10).ToDictionary(Function(i) CStr(frm.grdvGatilhos.Rows(i).Cells("GatilhoNome").Value),
                                                            Function(i) CType(frm.grdvGatilhos.Rows(i).Cells("GatilhoOK").Value, Drawing.Bitmap).GetPixel(8, 8).G > 100)
         Assert.True(marcados("{NFeStatus}"))
         Assert.False(marcados("{NFeDados}"))

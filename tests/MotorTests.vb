@@ -313,4 +313,38 @@ Public Class MotorTests
         Assert.Equal("3", ClienteValor("SELECT count(*) FROM pedidos WHERE gatilho = 'status'"))
         frm.Close()
     End Sub
+
+    <Fact>
+    Public Sub EnviarEmail_manda_o_XML_e_o_DANFE_e_para_sem_modelo()
+        AbrirBase()
+        For Each cfg In {({"mail.smtp", "127.0.0.1"}), ({"mail.port", "2526"}), ({"mail.login.username", ""}), ({"mail.ssl", "N"}), ({"mail.html", "N"}),
+                         ({"mail.nfe.subject", "NF-e: {mail.subject}"}), ({"mail.nfe.body.text", "Prezado cliente. {mail.body}"}),
+                         ({"nfe.danfe.modelo", "DANFE_Retrato.rpt"}), ({"nfe.danfe.logotipo", ""})}
+            SalvaConfig(cfg(0), cfg(1))
+        Next
+        Dim frm = Preparar("UPDATE nfe SET situacao = 'A'; INSERT INTO pedidos (gatilho, protocolo) VALUES ('{EnviarEmail}', '135260000000099');")
+        Dim strPasta As String = Path.Combine(strRepositorio, Format(Now, "yyyyMM"))
+        Directory.CreateDirectory(strPasta)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "procNFe.xml"), Path.Combine(strPasta, "135260000000099_v2.00_procNFe.xml"))
+        Dim strCaixa As String = Path.Combine(Pasta(), "caixa")
+        Using smtp As Process = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -c aiosmtpd.handlers.Mailbox " & strCaixa & " -l 127.0.0.1:2526") With {.UseShellExecute = False})
+            Try
+                Threading.Thread.Sleep(2000)
+                Processar(frm, atualizar:=True)
+                Assert.Equal("enviado", ClienteValor("SELECT retorno FROM pedidos"))
+                SalvaConfig("nfe.danfe.modelo", "naoexiste.rpt")
+                FecharDialogos(Sub() frm.cmdCarregaConfigs.PerformClick())
+                Processar(frm, atualizar:=True)
+            Finally
+                smtp.Kill()
+            End Try
+        End Using
+        Dim mensagem As String = File.ReadAllText(Directory.GetFiles(Path.Combine(strCaixa, "new")).Single)
+        For Each trecho In {"Subject: NF-e: Nota 135260000000099", "To: cliente@localhost", "Prezado cliente. Obrigado pela compra.", "135260000000099_v2.00_procNFe.xml", "135260000000099_v2.00_procNFe.pdf"}
+            Assert.Contains(trecho, mensagem)
+        Next
+        Assert.Empty(Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "temp"), "*procNFe.pdf"))
+        Assert.StartsWith("3.1|Modelo de DANFE não foi encontrado", ClienteValor("SELECT retorno FROM pedidos"))
+        frm.Close()
+    End Sub
 End Class

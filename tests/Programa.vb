@@ -25,8 +25,9 @@ Public Module Programa
     End Sub
 
     ''' <summary>
-    ''' Runs the action, answering each dialog it opens with Yes (or its first button), after typing
-    ''' texto into the dialog's first text box when given; returns how many.
+    ''' Runs the action, answering each dialog it opens with Yes, Open (or its first button), after
+    ''' typing texto into the dialog's first text box, or a file dialog's name box, when given; returns
+    ''' how many.
     ''' </summary>
     Public Function FecharDialogos(ByVal acao As Action, Optional ByVal texto As String = Nothing) As Integer
         Dim intFechados As Integer
@@ -37,8 +38,9 @@ Public Module Programa
                                      If Not frm.Modal Then Continue For
                                      Dim campo = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                      If campo IsNot Nothing Then Mensagens.Add(CStr(campo.GetValue(frm)))
-                                     If texto IsNot Nothing Then frm.Controls.OfType(Of TextBox).First.Text = texto
-                                     Dim botoes = frm.Controls.OfType(Of Button).OrderBy(Function(b) If(b.DialogResult = DialogResult.Yes, 0, 1))
+                                     Dim campoTexto = frm.Controls.OfType(Of TextBox).Cast(Of Control).Concat(frm.Controls.OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)).FirstOrDefault
+                                     If texto IsNot Nothing AndAlso campoTexto IsNot Nothing Then campoTexto.Text = texto
+                                     Dim botoes = frm.Controls.OfType(Of Button).OrderBy(Function(b) If(b.DialogResult = DialogResult.Yes OrElse b.Text = "Open", 0, 1))
                                      If botoes.Any Then botoes.First.PerformClick() Else frm.Close()
                                      intFechados += 1
                                  Next
