@@ -28,6 +28,7 @@ Partial Class MDIMain
         Me.mnuBuscarXML = New System.Windows.Forms.ToolStripMenuItem("Buscar XML")
         Me.mnuDANFEHomologar = New System.Windows.Forms.ToolStripMenuItem("Homologar DANFE")
         Me.mnuDANFEVisualizar = New System.Windows.Forms.ToolStripMenuItem("Visualizar DANFE")
+        Me.mnuInbox = New System.Windows.Forms.ToolStripMenuItem("Caixa de Entrada")
         Me.mnuConfiguracoes = New System.Windows.Forms.ToolStripMenuItem("Configurações")
         Me.mnuGatilhos = New System.Windows.Forms.ToolStripMenuItem("Gatilhos")
         Me.mnuGatilhosMestre = New System.Windows.Forms.ToolStripMenuItem("Mestre")
@@ -48,7 +49,7 @@ Partial Class MDIMain
         '
         'mnuFerramentas
         '
-        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuConfiguracoes, Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves, Me.mnuAssinaturaArquivo, Me.mnuAssinaturaLote, Me.mnuANSIToUTF8, Me.mnuBuscarXML, Me.mnuDANFEHomologar, Me.mnuDANFEVisualizar})
+        Me.mnuFerramentas.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuConfiguracoes, Me.mnuUsuarios, Me.mnuVariaveis, Me.mnuWebServices, Me.mnuCaracteres, Me.mnuChaves, Me.mnuAssinaturaArquivo, Me.mnuAssinaturaLote, Me.mnuANSIToUTF8, Me.mnuBuscarXML, Me.mnuDANFEHomologar, Me.mnuDANFEVisualizar, Me.mnuInbox})
         Me.mnuFerramentas.Name = "mnuFerramentas"
         Me.mnuUsuarios.Name = "mnuUsuarios"
         Me.mnuSair.Name = "mnuSair"
@@ -88,6 +89,7 @@ Partial Class MDIMain
     Friend WithEvents mnuBuscarXML As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDANFEHomologar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDANFEVisualizar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInbox As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuConfiguracoes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGatilhos As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGatilhosMestre As System.Windows.Forms.ToolStripMenuItem

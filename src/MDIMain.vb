@@ -112,6 +112,10 @@ Public Class MDIMain
         AbrirForm(New frmFerramentasDANFEVisualizar)
     End Sub
 
+    Private Sub mnuInbox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuInbox.Click
+        AbrirForm(New FrmInbox)
+    End Sub
+
     Private Sub mnuManutencao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuManutencao.Click
         AbrirForm(New frmQueryEditor)
     End Sub

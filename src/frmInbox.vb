@@ -38,7 +38,6 @@ Public Class FrmInbox
 
     Private Sub CmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdClose.Click
 
-        Do
             Dim arquivosDeMail As String() = Directory.GetFiles(strAppPath & "\mails\", "*.eml")
             For Each arquivo As String In arquivosDeMail
                 Try
@@ -50,7 +49,6 @@ Public Class FrmInbox
                 End Try
 
             Next
-        Loop
 
     End Sub
 

@@ -265,4 +265,11 @@ Public Class Stream
 
     Public Sub Flush()
     End Sub
+
+    ''' <summary>
+    ''' The text loaded (all of it; NumChars is not used).
+    ''' </summary>
+    Public Function ReadText(Optional ByVal NumChars As Integer = -1) As String
+        Return strTexto
+    End Function
 End Class
