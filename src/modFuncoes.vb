@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Xml
 
 Module modFuncoes
 
@@ -88,27 +87,18 @@ Module modFuncoes
     End Sub
 
     ''' <summary>
-    ''' Reads the file into Xml and validates it against schemas\Nome.xsd beside the exe. The
+    ''' Validates the file against schemas\Nome.xsd beside the exe (ValidaXML) and reads it into Xml. The
     ''' problems found are shown, and False returned.
     ''' </summary>
     Public Function ValidaSchema(ByVal Nome As String, ByVal Arquivo As String, ByRef Xml As String) As Boolean
-        Dim strErros As String = ""
-        Try
-            Xml = File.ReadAllText(Arquivo)
-            Dim settings As New XmlReaderSettings
-            settings.Schemas.Add(Nothing, strAppPath & "\schemas\" & Nome & ".xsd")
-            settings.ValidationType = ValidationType.Schema
-            AddHandler settings.ValidationEventHandler, Sub(s, e) strErros &= e.Message & vbNewLine
-            Using reader As XmlReader = XmlReader.Create(New StringReader(Xml), settings)
-                While reader.Read()
-                End While
-            End Using
-        Catch ex As Exception
-            strErros &= ex.Message
-        End Try
-        If strErros = "" Then Return True
-        SendError(strErros, "ValidaSchema(" & Nome & ")", False)
-        Return False
+        ValidaXML.xmlns = Nothing
+        ValidaXML.Run(Arquivo, strAppPath & "\schemas\" & Nome & ".xsd")
+        If Not ValidaXML.Valido Then
+            SendError(ValidaXML.Err.Full, "ValidaSchema(" & Nome & ")", False)
+            Return False
+        End If
+        Xml = File.ReadAllText(Arquivo)
+        Return True
     End Function
 
     ''' <summary>

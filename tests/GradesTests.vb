@@ -72,6 +72,7 @@ Public Class GradesTests
     <Fact>
     Public Sub WebServices_grava_edita_exclui_e_importa_mantendo_os_existentes()
         AbrirBase()
+        mySQLite.Execute("DELETE FROM webservices")
         Dim frm As New frmFerramentasWebServices
         frm.Show()
         Clicar(frm.tbGridSimples, "IN")

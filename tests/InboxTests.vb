@@ -61,7 +61,7 @@ Public Class InboxTests
             Assert.Equal(0, FecharDialogos(Sub() frm.CmdDownload.PerformClick()))
             Assert.Equal({"35261211222333000181550010000001011000007077-nfe.xml", "35261211222333000181550010000001021000007147-procNFe.xml"},
                          Directory.GetFiles(strAnexos).Select(Function(a) Path.GetFileName(a)).OrderBy(Function(a) a))
-            Assert.Equal("<conteudo>danfe.pdf</conteudo>".Replace("danfe.pdf", "35261211222333000181550010000001011000007077-nfe.xml"), File.ReadAllText(Directory.GetFiles(strAnexos).OrderBy(Function(a) a).First))
+            Assert.Equal("<conteudo>35261211222333000181550010000001011000007077-nfe.xml</conteudo>", File.ReadAllText(Directory.GetFiles(strAnexos).OrderBy(Function(a) a).First))
             Assert.Contains("Subject: 3", File.ReadAllText(Directory.GetFiles(strMails, "*.eml").Single))
             Assert.Empty(Directory.GetFiles(strCaixa, "*", SearchOption.AllDirectories).Where(Function(a) Not Path.GetFileName(a).StartsWith("dovecot")))
 

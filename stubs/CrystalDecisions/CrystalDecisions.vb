@@ -322,8 +322,6 @@ Namespace CrystalDecisions.Windows.Forms
 
     Public Enum ToolPanelViewType
         None = 0
-        GroupTree = 1
-        ParameterPanel = 2
     End Enum
 
     ''' <summary>
