@@ -10,8 +10,9 @@ Public Class DataGridViewMaskedEditCell
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, _
                                                   ByVal initialFormattedValue As Object, _
                                                   ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        ' Set the value of the editing control to the current cell value.
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, _
+        ' Set the value of the editing control to the current cell value. Under Mono the text box
+        ' cell's own version puts a plain text box in place of the editor, so it is skipped there.
+        If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, _
             dataGridViewCellStyle)
 
         ' Throws if the owning column is not a DataGridViewMaskedEditColumn.
@@ -21,6 +22,8 @@ Public Class DataGridViewMaskedEditCell
         'Obtem o objeto MaskedEditControl e aplica os parametros definidos.
         Dim editor As MaskedEditEditingControl = _
             CType(DataGridView.EditingControl, MaskedEditEditingControl)
+
+        editor.EditingControlDataGridView = DataGridView
 
         ' A missing value starts the editor empty instead of failing on ToString.
         If Not IsNothing(Value) Then

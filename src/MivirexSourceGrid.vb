@@ -1387,13 +1387,13 @@ Partial Public Class MivirexSourceGrid
     Private Sub CopiarSelecao()
         ' Copying goes through the grid's own Ctrl+C handling (ClipboardMode is set in New), so
         ' the grid must hold keyboard focus.
-        SendKeys.SendWait("^{C}")
+        SendKeys.SendWait("^c")
     End Sub
 
     Private Sub CopiarTudo()
         ' Selects every cell, copies, then deselects; any earlier selection is lost.
         Me.Selection.SelectRange(New SourceGrid.Range(0, 0, RowsCount - 1, ColumnsCount - 1), True)
-        SendKeys.SendWait("^{C}")
+        SendKeys.SendWait("^c")
         Me.Selection.SelectRange(New SourceGrid.Range(0, 0, RowsCount - 1, ColumnsCount - 1), False)
     End Sub
 
@@ -1511,6 +1511,28 @@ Partial Public Class MivirexSourceGrid
 
     Private Sub SetSelectionByCell()
         Me.SelectionMode = GridSelectionMode.Cell
+    End Sub
+
+    ''' <summary>
+    ''' Supervisor > Informações: the grid's name, version, queries and size in MivirexSourceGridInfo.
+    ''' </summary>
+    Private Sub GridInfo()
+        Dim info As New MivirexSourceGridInfo
+        Dim arrInfo(,) As Object = {{"Nome", Me.Name}, {"Versão", version}, {"SQL", mySQL}, {"SQLUpdate", mySQLUpdate},
+                                     {"SQLInsert", mySQLInsert}, {"Linhas", RowsCount - intFixedRows}, {"Colunas", ColumnsCount}}
+        info.Text = Replace(info.Text, "[grid.name]", Me.Name)
+        With info.MivirexSourceGrid1
+            .AddFixedRow()
+            .AddHeaderCol("Informação")
+            .AddHeaderCol("Valor")
+            For Row As Integer = 0 To arrInfo.GetUpperBound(0)
+                .AddRow()
+                .TextMatrix(Row + 1, 0) = arrInfo(Row, 0)
+                .TextMatrix(Row + 1, 1) = arrInfo(Row, 1)
+            Next
+            .Reload()
+        End With
+        info.ShowDialog()
     End Sub
 
 #End Region

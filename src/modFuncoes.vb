@@ -138,10 +138,11 @@ Module modFuncoes
     End Function
 
     ''' <summary>
-    ''' The date as dd/MM/yyyy, or "" when the text is not a date.
+    ''' The text as a date written dd/MM/yyyy (the mask's "00/00/0000"), or "" when it is not one.
     ''' </summary>
     Public Function ValidaData(ByVal Texto As String, ByVal Mascara As String) As String
-        If IsDate(Texto) Then Return Format(CDate(Texto), "dd/MM/yyyy")
+        Dim datData As Date
+        If Date.TryParseExact(Texto, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, datData) Then Return datData.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
         Return ""
     End Function
 

@@ -72,6 +72,24 @@ Public Module Programa
         Privado(barra, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
     End Sub
 
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Function XSetInputFocus(ByVal display As IntPtr, ByVal window As IntPtr, ByVal revert As Integer, ByVal time As IntPtr) As Integer
+    End Function
+
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Function XSync(ByVal display As IntPtr, ByVal discard As Boolean) As Integer
+    End Function
+
+    ''' <summary>
+    ''' Gives the window the X input focus, as a window manager does when it activates it (Xvfb has
+    ''' none), so that SendKeys reaches its focused control.
+    ''' </summary>
+    Public Sub Ativar(ByVal frm As Form)
+        Dim display As IntPtr = Type.GetType("System.Windows.Forms.XplatUIX11, System.Windows.Forms").GetField("DisplayHandle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        XSetInputFocus(display, frm.Handle, 2, IntPtr.Zero)
+        XSync(display, False)
+    End Sub
+
     Public Function Consulta(ByVal sql As String) As Object
         Return RePro.mySQLite.ExecuteReturn(sql)
     End Function
