@@ -14,14 +14,21 @@ Module modFuncoes
     End Sub
 
     ''' <summary>
-    ''' Nothing or DBNull gives Padrao; the value is then converted to Tipo, and a numeric type
-    ''' that receives no number gives 0.
+    ''' Nothing or DBNull counts as empty; the value is then converted to Tipo, and a numeric type
+    ''' that receives no number gives 0. A mask formats the converted value (2 with "00" gives "02");
+    ''' an empty one leaves it as converted.
     ''' </summary>
-    Public Function TrataNull(ByVal Valor As Object, ByVal Tipo As TypeCode, Optional ByVal Padrao As Object = "") As Object
-        If Valor Is Nothing OrElse IsDBNull(Valor) Then Valor = Padrao
-        If Tipo = TypeCode.String Then Return CStr(Valor)
-        If Not IsNumeric(Valor) Then Return Convert.ChangeType(0, Tipo)
-        Return Convert.ChangeType(Valor, Tipo)
+    Public Function TrataNull(ByVal Valor As Object, ByVal Tipo As TypeCode, Optional ByVal Mascara As String = "") As Object
+        If Valor Is Nothing OrElse IsDBNull(Valor) Then Valor = ""
+        If Tipo = TypeCode.String Then
+            Valor = CStr(Valor)
+        ElseIf Not IsNumeric(Valor) Then
+            Valor = Convert.ChangeType(0, Tipo)
+        Else
+            Valor = Convert.ChangeType(Valor, Tipo)
+        End If
+        If Mascara <> "" Then Return Format(Valor, Mascara)
+        Return Valor
     End Function
 
     Public Function IsEmpty(ByVal Valor As Object) As Boolean

@@ -3,11 +3,12 @@ Imports RePro
 Public Class FuncoesTests
 
     <Fact>
-    Public Sub TrataNull_troca_nulo_pelo_padrao_e_converte()
-        Assert.Equal("x", TrataNull(DBNull.Value, TypeCode.String, "x"))
-        Assert.Equal(0, TrataNull(Nothing, TypeCode.Int32))
-        Assert.Equal(12L, TrataNull("12", TypeCode.Int64))
-        Assert.Equal("", TrataNull(Nothing, TypeCode.String))
+    Public Sub TrataNull_converte_o_nulo_e_formata_com_a_mascara()
+        Assert.Equal("", TrataNull(DBNull.Value, TypeCode.String))
+        Assert.Equal(0, TrataNull(Nothing, TypeCode.Int32, ""))
+        Assert.Equal(12L, TrataNull("12", TypeCode.Int64, ""))
+        Assert.Equal("02", TrataNull("2", TypeCode.Int16, "00"))
+        Assert.Equal("00", TrataNull(DBNull.Value, TypeCode.Int16, "00"))
     End Sub
 
     <Fact>
