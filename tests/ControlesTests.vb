@@ -11,21 +11,6 @@ Public Class ControlesTests
 
     Private Const CONEXAO As String = "Driver={PostgreSQL Unicode};Server=localhost;Port=5432;Database=repro;Uid=repro;Pwd=repro"
 
-    Private Sub Cliente(ByVal sql As String)
-        Dim cn As New ADODB.Connection With {.ConnectionString = CONEXAO}
-        cn.Open()
-        cn.Execute(sql)
-        cn.Close()
-    End Sub
-
-    Private Function ClienteValor(ByVal sql As String) As String
-        Dim cn As New ADODB.Connection With {.ConnectionString = CONEXAO}, rs As New ADODB.Recordset
-        cn.Open()
-        rs.Open(sql, cn)
-        ClienteValor = rs.Fields(0).Value.ToString
-        cn.Close()
-    End Function
-
     ''' <summary>
     ''' A form holding a grid with one fixed row; the user confirms each row deletion.
     ''' </summary>
@@ -70,7 +55,7 @@ Public Class ControlesTests
         Dim cultura = CultureInfo.CurrentCulture
         CultureInfo.CurrentCulture = New CultureInfo("pt-BR")
         Try
-            Cliente("DROP TABLE IF EXISTS itens_grade; CREATE TABLE itens_grade(id int PRIMARY KEY, descricao varchar(40), qtde int, preco numeric(10,2), total numeric(10,2));" &
+            Cliente(CONEXAO, "DROP TABLE IF EXISTS itens_grade; CREATE TABLE itens_grade(id int PRIMARY KEY, descricao varchar(40), qtde int, preco numeric(10,2), total numeric(10,2));" &
                     "INSERT INTO itens_grade VALUES(1, 'Parafuso', 10, 0.50, 5.00), (2, 'Porca', 4, 0.25, 1.00)")
             Dim grade = Hospedar()
             grade.AddHeaderCol("Id", ColAlignment:=MivirexSourceGrid.CellAlignment.Right, CellType:=TypeCode.Int32)
@@ -99,11 +84,11 @@ Public Class ControlesTests
             editor.Text = "6"
             Privado(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("3,00", grade(1, 4))
-            Assert.Equal("10", ClienteValor("SELECT qtde FROM itens_grade WHERE id=1"))
+            Assert.Equal("10", ClienteValor(CONEXAO, "SELECT qtde FROM itens_grade WHERE id=1"))
 
             ' leaving the row writes it back
             Mouse(grade, 2, 1, "OnMouseDown", "OnMouseClick")
-            Assert.Equal("6|3.00|Parafuso", ClienteValor("SELECT qtde || '|' || total || '|' || descricao FROM itens_grade WHERE id=1"))
+            Assert.Equal("6|3.00|Parafuso", ClienteValor(CONEXAO, "SELECT qtde || '|' || total || '|' || descricao FROM itens_grade WHERE id=1"))
             grade.FindForm.Close()
         Finally
             CultureInfo.CurrentCulture = cultura
@@ -112,7 +97,7 @@ Public Class ControlesTests
 
     <Fact>
     Public Sub SourceGrid_recusa_colunas_a_mais_e_mantem_a_linha_quando_a_gravacao_falha()
-        Cliente("DROP TABLE IF EXISTS itens_grade; CREATE TABLE itens_grade(id int PRIMARY KEY, qtde int); INSERT INTO itens_grade VALUES(1, 10), (2, 4)")
+        Cliente(CONEXAO, "DROP TABLE IF EXISTS itens_grade; CREATE TABLE itens_grade(id int PRIMARY KEY, qtde int); INSERT INTO itens_grade VALUES(1, 10), (2, 4)")
         Dim grade = Hospedar()
         grade.AddHeaderCol("Id", CellType:=TypeCode.Int32)
         grade.SQL = "SELECT id, qtde FROM itens_grade ORDER BY id"
@@ -128,7 +113,7 @@ Public Class ControlesTests
         Assert.Equal(1, FecharDialogos(Sub() Mouse(grade, 2, 1, "OnMouseDown")))
         Assert.Contains("nao_existe", Mensagens(0))
         Assert.Equal(1, grade.Selection.ActivePosition.Row)
-        Assert.Equal("10", ClienteValor("SELECT qtde FROM itens_grade WHERE id=1"))
+        Assert.Equal("10", ClienteValor(CONEXAO, "SELECT qtde FROM itens_grade WHERE id=1"))
         grade.FindForm.Close()
     End Sub
 

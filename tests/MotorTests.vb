@@ -11,23 +11,6 @@ Public Class MotorTests
     Private strRepositorio As String
     Private strProtocolos As String
 
-    Private Sub Cliente(ByVal sql As String)
-        Dim cn As New ADODB.Connection
-        cn.ConnectionString = strConnString
-        cn.Open()
-        cn.Execute(sql)
-        cn.Close()
-    End Sub
-
-    Private Function ClienteValor(ByVal sql As String) As String
-        Dim cn As New ADODB.Connection, rs As New ADODB.Recordset
-        cn.ConnectionString = strConnString
-        cn.Open()
-        rs.Open(sql, cn)
-        ClienteValor = rs.Fields(0).Value.ToString
-        cn.Close()
-    End Function
-
     ''' <summary>
     ''' Client tables and triggers in place, the test certificate chosen, Gatilhos Testes open with
     ''' its settings loaded.

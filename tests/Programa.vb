@@ -90,6 +90,35 @@ Public Module Programa
         XSync(display, False)
     End Sub
 
+    ''' <summary>
+    ''' Runs the statements on the client database (the program's connection unless another is given).
+    ''' </summary>
+    Public Sub Cliente(ByVal sql As String)
+        Cliente(RePro.strConnString, sql)
+    End Sub
+
+    Public Sub Cliente(ByVal conexao As String, ByVal sql As String)
+        Dim cn As New ADODB.Connection With {.ConnectionString = conexao}
+        cn.Open()
+        cn.Execute(sql)
+        cn.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The first value the query gives on the client database, as text.
+    ''' </summary>
+    Public Function ClienteValor(ByVal sql As String) As String
+        Return ClienteValor(RePro.strConnString, sql)
+    End Function
+
+    Public Function ClienteValor(ByVal conexao As String, ByVal sql As String) As String
+        Dim cn As New ADODB.Connection With {.ConnectionString = conexao}, rs As New ADODB.Recordset
+        cn.Open()
+        rs.Open(sql, cn)
+        ClienteValor = rs.Fields(0).Value.ToString
+        cn.Close()
+    End Function
+
     Public Function Consulta(ByVal sql As String) As Object
         Return RePro.mySQLite.ExecuteReturn(sql)
     End Function

@@ -3,7 +3,7 @@
 ' row and column; Redim, rows inserted and removed, column widths and visibility, fixed rows and
 ' columns (kept in view while scrolling), focus and selection by cell, row or column, the
 ' CustomEvents controller events (click, double-click, focus, edit, value, mouse and key), editing
-' in a text box typed by the cell, clipboard copy/cut/paste/delete, sorting by a header click and
+' in a text box typed by the cell, copying the selection (Ctrl+C), sorting by a header click and
 ' printing a range. Drawn plainly: fixed row height, no themes.
 
 Imports System.Drawing.Drawing2D
@@ -172,11 +172,6 @@ Namespace SourceGrid
 
     Public Class RowCancelEventArgs
         Inherits CancelEventArgs
-        Friend ReadOnly Row As Integer
-
-        Friend Sub New(ByVal row As Integer)
-            Me.Row = row
-        End Sub
     End Class
 
     Public Class SortRangeRowsEventArgs
@@ -634,39 +629,13 @@ Namespace SourceGrid
             posMouse = Position.Empty
         End Sub
 
-        Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
-            Select Case keyData And Keys.KeyCode
-                Case Keys.Up, Keys.Down, Keys.Left, Keys.Right, Keys.Enter
-                    Return True
-            End Select
-            Return MyBase.IsInputKey(keyData)
-        End Function
-
+        ''' <summary>
+        ''' The focused cell gets KeyDown; Ctrl+C copies the selection when ClipboardMode allows it.
+        ''' </summary>
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             MyBase.OnKeyDown(e)
-            Dim p = Selection.ActivePosition
-            Notify(p, "KeyDown", e)
-            If e.Control AndAlso e.KeyCode = Keys.C AndAlso ClipboardMode.HasFlag(ClipboardMode.Copy) Then
-                CopySelection()
-            ElseIf e.Control AndAlso e.KeyCode = Keys.X AndAlso ClipboardMode.HasFlag(ClipboardMode.Cut) Then
-                CopySelection()
-                ClearSelection()
-            ElseIf e.Control AndAlso e.KeyCode = Keys.V AndAlso ClipboardMode.HasFlag(ClipboardMode.Paste) Then
-                Paste(p)
-            ElseIf e.KeyCode = Keys.Delete AndAlso ClipboardMode.HasFlag(ClipboardMode.Delete) Then
-                ClearSelection()
-            ElseIf e.KeyCode = Keys.F2 Then
-                StartEdit(p)
-            ElseIf p.Row >= 0 Then
-                Dim destino As Position = p
-                Select Case e.KeyCode
-                    Case Keys.Up : destino = New Position(p.Row - 1, p.Column)
-                    Case Keys.Down : destino = New Position(p.Row + 1, p.Column)
-                    Case Keys.Left : destino = New Position(p.Row, p.Column - 1)
-                    Case Keys.Right : destino = New Position(p.Row, p.Column + 1)
-                End Select
-                If destino.Row >= intFixedRows AndAlso destino.Column >= intFixedColumns AndAlso Not destino.Equals(p) Then Selection.Focus(destino, True)
-            End If
+            Notify(Selection.ActivePosition, "KeyDown", e)
+            If e.Control AndAlso e.KeyCode = Keys.C AndAlso ClipboardMode.HasFlag(ClipboardMode.Copy) Then CopySelection()
         End Sub
 
         ''' <summary>
@@ -677,28 +646,6 @@ Namespace SourceGrid
             If regiao.GetCellsPositions.Count = 0 Then Return
             Dim texto = String.Join(vbCrLf, regiao.GetRowsIndex.Select(Function(r) String.Join(vbTab, regiao.GetColumnsIndex.Select(Function(c) If(GetCell(New Position(r, c))?.DisplayText, "")))))
             Clipboard.SetText(texto)
-        End Sub
-
-        Private Sub ClearSelection()
-            For Each p In Selection.GetSelectionRegion.GetCellsPositions
-                If GetCell(p)?.ValueType IsNot Nothing Then SetValue(p, Nothing)
-            Next
-        End Sub
-
-        ''' <summary>
-        ''' The clipboard's text into the editable cells from the position on, by line and tab.
-        ''' </summary>
-        Private Sub Paste(ByVal p As Position)
-            If p.Row < 0 OrElse Not Clipboard.ContainsText Then Return
-            Dim arrLinhas = Clipboard.GetText.Replace(vbCrLf, vbLf).TrimEnd(vbLf(0)).Split(vbLf(0))
-            For i As Integer = 0 To arrLinhas.Length - 1
-                Dim arrValores = arrLinhas(i).Split(vbTab(0))
-                For j As Integer = 0 To arrValores.Length - 1
-                    Dim destino As New Position(p.Row + i, p.Column + j)
-                    Dim cell = GetCell(destino)
-                    If cell?.ValueType IsNot Nothing Then SetValue(destino, Converter(arrValores(j), cell.ValueType))
-                Next
-            Next
         End Sub
 
         Private Shared Function Converter(ByVal texto As String, ByVal tipo As Type) As Object
@@ -917,7 +864,7 @@ Namespace SourceGrid.Selection
             If Not p.Equals(anterior) Then
                 grid.Notify(anterior, "FocusLeaving", EventArgs.Empty)
                 If anterior.Row >= 0 AndAlso anterior.Row <> p.Row Then
-                    Dim e As New RowCancelEventArgs(anterior.Row)
+                    Dim e As New RowCancelEventArgs
                     RaiseEvent FocusRowLeaving(Me, e)
                     If e.Cancel Then Return False
                 End If
