@@ -13,6 +13,6 @@ Public Class DataGridViewMaskedEditColumn
     Public Property AceitarNulo() As Boolean
     Public Property Mask() As String = ""
     Public Property PromptChar() As Char = "_"c
-    Public Property ValidatingType() As Type
+    Public Property ValidatingType() As Type = GetType(String)
 
 End Class

@@ -1,4 +1,4 @@
-Imports SourceGrid
+﻿Imports SourceGrid
 
 Partial Public Class MivirexSourceGrid
     Inherits Grid
@@ -1472,7 +1472,23 @@ Partial Public Class MivirexSourceGrid
         End If
     End Sub
 
+    ''' <summary>
+    ''' Saves the rows as shown (fixed rows included, hidden columns left out) to the .xlsx workbook
+    ''' the user names.
+    ''' </summary>
     Private Sub ExportToExcel()
+        Dim dlg As New SaveFileDialog With {.Filter = "Excel (*.xlsx)|*.xlsx", .DefaultExt = "xlsx"}
+        Dim linhas As New List(Of Dictionary(Of String, Object))
+        Dim Row, Col As Integer
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+        For Row = 0 To RowsCount - 1
+            Dim linha As New Dictionary(Of String, Object)
+            For Col = 0 To ColumnsCount - 1
+                If Columns(Col).Visible Then linha.Add(CStr(Col), Convert.ToString(Me(Row, Col)))
+            Next
+            linhas.Add(linha)
+        Next
+        MiniExcelLibs.MiniExcel.SaveAs(dlg.FileName, linhas, printHeader:=False, overwriteFile:=True)
     End Sub
 
     Private Sub ExportToXML()

@@ -75,6 +75,12 @@ Public Class ControlesTests
             Assert.Equal(DevAge.Drawing.ContentAlignment.MiddleRight, grade.Item(1, 3).View.TextAlignment)
             Assert.Equal(DevAge.Drawing.ContentAlignment.MiddleCenter, grade.Item(1, 4).View.TextAlignment)
 
+            ' Exportar > Excel saves the rows as shown to the workbook the user names
+            Dim planilha = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".xlsx")
+            FecharDialogos(Sub() Menu(grade, "Exportar", "Excel"), planilha)
+            Assert.Equal({"Id|Descrição|Qtde|Preço|Total", "1|Parafuso|10|0,50|5,00", "2|Porca|4|0,25|1,00"},
+                         MiniExcelLibs.MiniExcel.Query(planilha).Cast(Of IDictionary(Of String, Object)).Select(Function(l) String.Join("|", l.Values)))
+
             ' a read-only column opens no editor; Qtde does, and its new value recalculates Total
             Mouse(grade, 1, 3, "OnMouseDown", "OnMouseClick", "OnMouseDoubleClick")
             Assert.Empty(grade.Controls.OfType(Of TextBox))
@@ -186,8 +192,8 @@ Public Class ControlesTests
     Public Sub Coluna_mascarada_edita_data_e_hora_e_recusa_data_invalida()
         Dim frm As New Form
         Dim grade As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False}
-        grade.Columns.Add(New DataGridViewMaskedEditColumn With {.Name = "Data", .Mask = "00/00/0000", .ValidatingType = GetType(String)})
-        grade.Columns.Add(New DataGridViewMaskedEditColumn With {.Name = "Hora", .Mask = "00:00", .ValidatingType = GetType(String)})
+        grade.Columns.Add(New DataGridViewMaskedEditColumn With {.Name = "Data", .Mask = "00/00/0000"})
+        grade.Columns.Add(New DataGridViewMaskedEditColumn With {.Name = "Hora", .Mask = "00:00"})
         frm.Controls.Add(grade)
         frm.Show()
         grade.Rows.Add(2)

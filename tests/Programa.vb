@@ -40,7 +40,7 @@ Public Module Programa
                                      If campo IsNot Nothing Then Mensagens.Add(CStr(campo.GetValue(frm)))
                                      Dim campoTexto = frm.Controls.OfType(Of TextBox).Cast(Of Control).Concat(frm.Controls.OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)).FirstOrDefault
                                      If texto IsNot Nothing AndAlso campoTexto IsNot Nothing Then campoTexto.Text = texto
-                                     Dim botoes = frm.Controls.OfType(Of Button).OrderBy(Function(b) If(b.DialogResult = DialogResult.Yes OrElse b.Text = "Open", 0, 1))
+                                     Dim botoes = frm.Controls.OfType(Of Button).OrderBy(Function(b) If(b.DialogResult = DialogResult.Yes OrElse b.Text = "Open" OrElse b.Text = "Save", 0, 1))
                                      If botoes.Any Then botoes.First.PerformClick() Else frm.Close()
                                      intFechados += 1
                                  Next
