@@ -151,8 +151,9 @@ Public Class frmFerramentasBuscarXML
             strExt = ""
             ' The search path is the root element of the chosen file type followed by the field
             ' path. When the field is "#", the typed path is used instead. Example: "/nfeProc" &
-            ' "/NFe/infNFe/ide/nNF" gives "/nfeProc/NFe/infNFe/ide/nNF".
-            strXPath = cmbTipoXML.ValueHidden & IIf(cmbTemplateItens.Value <> "#", cmbTemplateItens.Value, txtXPath.Text)
+            ' "/NFe/infNFe/ide/nNF" gives "/nfeProc/NFe/infNFe/ide/nNF". The template fields
+            ' already begin at /NFe, so the NFe type puts no root in front of them.
+            strXPath = IIf(cmbTemplateItens.Value <> "#", IIf(cmbTipoXML.ValueHidden = "/NFe", "", cmbTipoXML.ValueHidden) & cmbTemplateItens.Value, cmbTipoXML.ValueHidden & txtXPath.Text)
             ' The match pattern comes from the search case: the word "value" is replaced by the
             ' typed text. For example, "Que contenha" with "123" gives "*123*", and "Exatamente"
             ' gives "123".
@@ -362,7 +363,7 @@ Public Class frmFerramentasBuscarXML
     Private Sub cmbTemplateItens_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTemplateItens.Leave
         If cmbTemplateItens.Value <> "#" Then
             ' Shows the full path of the chosen field in the path box.
-            txtXPath.Text = cmbTipoXML.ValueHidden & cmbTemplateItens.Value
+            txtXPath.Text = IIf(cmbTipoXML.ValueHidden = "/NFe", "", cmbTipoXML.ValueHidden) & cmbTemplateItens.Value
         End If
     End Sub
 

@@ -17,7 +17,7 @@ Module modDeclaracoes
     ''' and the database path that also builds on it.
     ''' </summary>
     Public strConfigFile As String = strAppPath & "\config.xml"
-    Public strAppVersion As String = ""
+    Public strAppVersion As String = My.Application.Info.Version.ToString
     Public strAppSerialKey As String = ""
     Public strAppRegPara As String = ""
     Public strAppRegDocto As String = ""

@@ -99,6 +99,7 @@ Public Class MotorTests
             Assert.Equal(chave & "-nfe.xml", Path.GetFileName(arquivo))
             Assert.Equal("NFe" & chave, xDoc.GetElementsByTagName("infNFe")(0).Attributes("Id").Value)
             Assert.Equal(chave.Substring(43), ide("cDV").InnerText)
+            Assert.Equal("RePro " & RePro.My.MyProject.Application.Info.Version.ToString, ide("verProc").InnerText)
             Assert.Equal({"1", "2"}, xDoc.GetElementsByTagName("det").Cast(Of XmlNode).Select(Function(d) d.Attributes("nItem").Value))
             Assert.True(Assinado(xDoc))
             Assert.True(Valido(arquivo, "nfe_v2.00.xsd"), ValidaXML.Err.Full)

@@ -80,6 +80,11 @@ Public Class XmlTests
         frm.cmdBuscar.PerformClick()
         Assert.Equal(1, frm.dgvXMLs.RowCount)
         Assert.EndsWith("a-nfe.xml", CStr(frm.dgvXMLs(0, 1)))
+        ' a field of the NFe template already begins at /NFe
+        frm.cmbTemplate.SelectedIndex = 0
+        frm.cmbTemplateItens.Buscar = "/NFe/infNFe/ide/nNF"
+        frm.cmdBuscar.PerformClick()
+        Assert.Equal(1, frm.dgvXMLs.RowCount)
 
         frm.cmbAcao.Buscar = "select.all"
         Assert.Equal("X", frm.dgvXMLs(0, 0))
