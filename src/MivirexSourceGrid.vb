@@ -1,4 +1,4 @@
-﻿Imports SourceGrid
+Imports SourceGrid
 
 Partial Public Class MivirexSourceGrid
     Inherits Grid
