@@ -26,7 +26,7 @@ Public Class ClsCrypto
         Dim desdencrypt As ICryptoTransform = des.CreateDecryptor()
         Dim buff() As Byte = Convert.FromBase64String(texto)
 
-        Return (Encoding.ASCII.GetString(desdencrypt.TransformFinalBlock(buff, 0, buff.Length)))
+        Return (Encoding.UTF8.GetString(desdencrypt.TransformFinalBlock(buff, 0, buff.Length)))
 
     End Function
 
@@ -39,7 +39,7 @@ Public Class ClsCrypto
 
         Dim desdencrypt As ICryptoTransform = des.CreateEncryptor()
 
-        Dim buff As Byte() = (New ASCIIEncoding).GetBytes(texto)
+        Dim buff As Byte() = (New UTF8Encoding).GetBytes(texto)
 
         Return Convert.ToBase64String(desdencrypt.TransformFinalBlock(buff, 0, buff.Length))
 
@@ -69,7 +69,7 @@ Public Class ClsCrypto
     End Function
 
     Public Function GetMD5HashFromFile(ByVal FilePath As String) As String
-        Dim fs As New FileStream(FilePath, FileMode.Open)
+        Dim fs As New FileStream(FilePath, FileMode.Open, FileAccess.Read, FileShare.Read)
         Dim md5 As MD5 = New MD5CryptoServiceProvider
         Dim fileData() As Byte = md5.ComputeHash(fs)
         fs.Close()
