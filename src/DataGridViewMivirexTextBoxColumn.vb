@@ -36,8 +36,8 @@ Public Class DataGridViewMivirexTextBoxColumn
         End Get
         Set(ByVal value As DataGridViewCell)
             ' A null template is passed through without the type check.
-            If Not value Is Nothing AndAlso Not value.GetType.IsAssignableFrom( _
-                GetType(DataGridViewMivirexTextBoxCell)) Then
+            If Not value Is Nothing AndAlso Not GetType(DataGridViewMivirexTextBoxCell).IsAssignableFrom( _
+                value.GetType) Then
                 Throw New InvalidCastException("Must be a " & _
                     "DataGridViewMivirexTextBoxCell")
             End If
