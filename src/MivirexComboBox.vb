@@ -20,7 +20,7 @@ Public Class MivirexComboBox
     ''' Index into both Items and arrComboValues, with -1 meaning no match. Add appends to both,
     ''' which keeps the two lists aligned.
     ''' </summary>
-    Dim intCurIndex As Integer
+    Dim intCurIndex As Integer = -1
 
     Private BGColorDisabled_ As Color = Color.LemonChiffon
     Private BGColorOnFocus_ As Color = Color.LightGray
@@ -32,7 +32,7 @@ Public Class MivirexComboBox
     Private CharCase As CharacterCasing = CharacterCasing.Normal
 
     Private arrComboValues As ArrayList = New ArrayList
-    Private ParentEnabled As Boolean
+    Private ParentEnabled As Boolean = True
 
     Public Property BGColorDisabled() As Color
         Get
@@ -237,6 +237,7 @@ Public Class MivirexComboBox
                 blnNoChange = False
             Next
         Catch ex As Exception
+            blnNoChange = False
             MsgBox(Name & ":BuscarError:" & ex.Message)
         End Try
 
@@ -246,6 +247,7 @@ Public Class MivirexComboBox
         Me.DataSource = Nothing
         Me.Items.Clear()
         Me.arrComboValues.Clear()
+        Me.intCurIndex = -1
     End Sub
 
     ''' <summary>
@@ -325,7 +327,7 @@ Public Class MivirexComboBox
                 blnFound = True
                 intCurIndex = i
 
-                Me.Select(strText.Length, Text.Length)
+                Me.Select(intTextLen, Text.Length - intTextLen)
 
                 Exit For
             End If
