@@ -430,8 +430,8 @@ Partial Public Class MivirexSourceGrid
                 ' get a plain cell.
                 If arrCellReadOnly(Col) = False Then
                     Select Case arrCellType(Col)
-                        Case TypeCode.DBNull
-                        Case TypeCode.Object
+                        Case TypeCode.DBNull, TypeCode.Object
+                            Me.Item(Row, Col) = New Cells.Cell(ValuesFormatted(CShort(Col), Value))
                         Case Else
                             barType = CType(arrCellSystemType(Col), Type)
                             ' Values pass through the column format before they are stored.
@@ -556,7 +556,7 @@ Partial Public Class MivirexSourceGrid
         Dim sizezinho As Size
         Dim Generator As System.Windows.Forms.TextRenderer = Nothing
 
-        If Col > Me.ColumnsCount Then Exit Sub
+        If Col >= Me.ColumnsCount Then Exit Sub
 
         With Me
             For Row = 0 To .RowsCount - 1
@@ -1161,6 +1161,8 @@ Partial Public Class MivirexSourceGrid
         Catch ex As Exception
             Throw New Exception(ex.Message)
         Finally
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
             cn = Nothing
             rs = Nothing
         End Try
@@ -1269,8 +1271,8 @@ Partial Public Class MivirexSourceGrid
                 Throw New Exception("A coluna final [ColEnd] é maior que a quatidade de colunas.")
             End If
             If intFixedCols > 0 Then
-                ' ColStart must be greater than the fixed-column count.
-                If ColStart <= intFixedCols Then
+                ' ColStart must be at or after the first non-fixed column.
+                If ColStart <= intFixedCols - 1 Then
                     Throw New Exception("A coluna inicial [ColStart] não pode ser coluna fixa de cabeçalho.")
                 End If
             End If
@@ -1633,6 +1635,7 @@ Partial Public Class MivirexSourceGrid
 
     Private Sub CellFocusEntering_FocusEntering(ByVal sender As Object, ByVal e As EventArgs) Handles MeCellEvents.FocusEntering
         SetCurrentvalues(sender)
+        RaiseEvent CellFocusEntering(sender, New CellClickEventArgs(CurrentRow, CurrentCol, CurrentValue))
     End Sub
 
 #End Region
@@ -1958,9 +1961,12 @@ Partial Public Class MivirexSourceGrid
                     Dim strValue As String
                     strValue = Me.TextMatrix(CurrentRow, CShort(Col), CShort(0))
                     ' Cell text is put into point-decimal form by dropping "." and turning ","
-                    ' into ".", so "1.234,56" becomes "1234.56". This runs for every column type.
-                    strValue = Replace(strValue, ".", "")
-                    strValue = Replace(strValue, ",", ".")
+                    ' into ".", so "1.234,56" becomes "1234.56". This runs only for numeric columns.
+                    Select Case arrCellType(Col)
+                        Case TypeCode.Int16, TypeCode.Int32, TypeCode.Int64, TypeCode.Decimal, TypeCode.Double, TypeCode.Single
+                            strValue = Replace(strValue, ".", "")
+                            strValue = Replace(strValue, ",", ".")
+                    End Select
                     ' Empty cells get a type default: "" for strings, "0" for integer and floating
                     ' types, and the "null" marker for everything else.
                     If IsEmpty(strValue) Then
@@ -2037,6 +2043,7 @@ Partial Public Class MivirexSourceGrid
             mySelection.Border = mySelection.Border.SetDashStyle(Drawing2D.DashStyle.Solid)
             mySelection.BackColor = Color.FromArgb(50, Color.Red)
         Finally
+            If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
             cmd = Nothing
             cn = Nothing
         End Try
@@ -2125,7 +2132,7 @@ Partial Public Class MivirexSourceGrid
             ' The new row is dropped on focus leave unless it is edited.
             blnNewRow = True
         Catch ex As Exception
-
+            Throw New Exception(ex.Message)
         End Try
     End Sub
 
@@ -2184,7 +2191,7 @@ Partial Public Class MivirexSourceGrid
     ''' </summary>
     ''' <remarks></remarks>
     Sub MoveLast()
-        SetCellFocus(CShort(RowsCount), CShort(CurrentCol))
+        SetCellFocus(CShort(RowsCount - 1), CShort(CurrentCol))
     End Sub
 
 #End Region
@@ -2284,8 +2291,8 @@ Partial Public Class MivirexSourceGrid
     End Sub
 
     ''' <summary>
-    ''' Builds an NCalc condition from the current row. Numeric columns are reparsed and reprinted
-    ''' in the current culture; text and date columns are wrapped in single quotes. Example: "[2]
+    ''' Builds an NCalc condition from the current row. Numeric columns are reparsed in the current
+    ''' culture and reprinted in invariant form; text and date columns are wrapped in single quotes. Example: "[2]
     ''' &gt; 100" with "150" in an integer column becomes "150 &gt; 100" and paints TrueColor.
     ''' </summary>
     Private Sub RowColorIIfSet(ByVal Formula As String, ByVal TrueColor As Color, ByVal FalseColor As Color)
@@ -2312,7 +2319,7 @@ Partial Public Class MivirexSourceGrid
                             strValue = CInt(strValue).ToString
                         Case TypeCode.Decimal, TypeCode.Double, TypeCode.Single
                             strValue = Trim(CStr(Me(CurrentRow, NumberField, 0)))
-                            strValue = CDbl(strValue).ToString
+                            strValue = CDbl(strValue).ToString(System.Globalization.CultureInfo.InvariantCulture)
                         Case TypeCode.DateTime
                             strValue = "'" & Trim(CStr(Me(CurrentRow, NumberField, 0))) & "'"
                         Case Else

@@ -91,10 +91,14 @@ Public Class ControlesTests
             Privado(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("3,00", grade(1, 4))
             Assert.Equal("10", ClienteValor(CONEXAO, "SELECT qtde FROM itens_grade WHERE id=1"))
+            Mouse(grade, 1, 1, "OnMouseDown", "OnMouseClick", "OnMouseDoubleClick")
+            editor = grade.Controls.OfType(Of TextBox).Single(Function(t) t.Visible)
+            editor.Text = "Parafuso 3,5 mm"
+            Privado(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
 
-            ' leaving the row writes it back
+            ' leaving the row writes it back, the text as typed
             Mouse(grade, 2, 1, "OnMouseDown", "OnMouseClick")
-            Assert.Equal("6|3.00|Parafuso", ClienteValor(CONEXAO, "SELECT qtde || '|' || total || '|' || descricao FROM itens_grade WHERE id=1"))
+            Assert.Equal("6|3.00|Parafuso 3,5 mm", ClienteValor(CONEXAO, "SELECT qtde || '|' || total || '|' || descricao FROM itens_grade WHERE id=1"))
             grade.FindForm.Close()
         Finally
             CultureInfo.CurrentCulture = cultura

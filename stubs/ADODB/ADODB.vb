@@ -68,6 +68,11 @@ Public Enum DataTypeEnum
     adLongVarWChar = 203
 End Enum
 
+Public Enum ObjectStateEnum
+    adStateClosed = 0
+    adStateOpen = 1
+End Enum
+
 Public Class Connection
     Public Property ConnectionString As String = ""
     Public Property CursorLocation As CursorLocationEnum = CursorLocationEnum.adUseServer
@@ -89,6 +94,12 @@ Public Class Connection
         If Odbc IsNot Nothing Then Odbc.Close()
         Odbc = Nothing
     End Sub
+
+    Public ReadOnly Property State As ObjectStateEnum
+        Get
+            Return If(Odbc Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+        End Get
+    End Property
 
     ''' <summary>
     ''' Runs a statement that returns no rows; RecordsAffected receives the count.
@@ -211,6 +222,12 @@ Public Class Recordset
     Public Sub Close()
         Table = Nothing
     End Sub
+
+    Public ReadOnly Property State As ObjectStateEnum
+        Get
+            Return If(Table Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+        End Get
+    End Property
 End Class
 
 Public Class Parameter
