@@ -17,7 +17,7 @@ Friend Class MivirexTextBoxEditingControl
 
     Public Property EditingControlFormattedValue() As Object Implements IDataGridViewEditingControl.EditingControlFormattedValue
         Get
-            Return Me.valueIsChanged.ToString
+            Return Me.GetEditingControlFormattedValue(DataGridViewDataErrorContexts.Formatting)
         End Get
         Set(ByVal value As Object)
             If TypeOf value Is String Then
