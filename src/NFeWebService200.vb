@@ -76,6 +76,7 @@ Public Class NFeWebService200
             With wsNFeStatusServico200
                 .nfeCabecMsgValue = _nfeCabecMsg
                 .Url = angNFeXMLGen.WebServices.Url("NfeStatusServico")
+                .ClientCertificates.Clear()
                 .ClientCertificates.Add(NFeCertificado.oCertificado)
                 .Timeout = wsTimeOut
                 .InitializeLifetimeService()
@@ -122,6 +123,7 @@ Public Class NFeWebService200
             With wsNFeRecepcao200
                 .nfeCabecMsgValue = _nfeCabecMsg
                 .Url = angNFeXMLGen.WebServices.Url("NfeRecepcao")
+                .ClientCertificates.Clear()
                 .ClientCertificates.Add(NFeCertificado.oCertificado)
                 .Timeout = wsTimeOut
                 .InitializeLifetimeService()
@@ -161,6 +163,7 @@ Public Class NFeWebService200
             With wsNFeRetRecepcao200
                 .nfeCabecMsgValue = _nfeCabecMsg
                 .Url = angNFeXMLGen.WebServices.Url("NfeRetRecepcao")
+                .ClientCertificates.Clear()
                 .ClientCertificates.Add(NFeCertificado.oCertificado)
                 .Timeout = wsTimeOut
                 .InitializeLifetimeService()
@@ -199,6 +202,7 @@ Public Class NFeWebService200
             With wsNFeConsultaChave200
                 .nfeCabecMsgValue = _nfeCabecMsg
                 .Url = angNFeXMLGen.WebServices.Url("NfeConsultaNF")
+                .ClientCertificates.Clear()
                 .ClientCertificates.Add(NFeCertificado.oCertificado)
                 .Timeout = wsTimeOut
                 .InitializeLifetimeService()
@@ -237,6 +241,7 @@ Public Class NFeWebService200
             With wsNFeCancelamento200
                 .nfeCabecMsgValue = _nfeCabecMsg
                 .Url = angNFeXMLGen.WebServices.Url("NfeCancelamento")
+                .ClientCertificates.Clear()
                 .ClientCertificates.Add(NFeCertificado.oCertificado)
                 .Timeout = wsTimeOut
                 .InitializeLifetimeService()
@@ -275,6 +280,7 @@ Public Class NFeWebService200
             With wsNFeInutilizacao200
                 .nfeCabecMsgValue = _nfeCabecMsg
                 .Url = angNFeXMLGen.WebServices.Url("NfeInutilizacao")
+                .ClientCertificates.Clear()
                 .ClientCertificates.Add(NFeCertificado.oCertificado)
                 .Timeout = wsTimeOut
                 .InitializeLifetimeService()
@@ -313,6 +319,7 @@ Public Class NFeWebService200
             With wsNFeRecepcaoEvento200
                 .nfeCabecMsgValue = _nfeCabecMsg
                 .Url = angNFeXMLGen.WebServices.Url("NfeRecepcaoEvento")
+                .ClientCertificates.Clear()
                 .ClientCertificates.Add(NFeCertificado.oCertificado)
                 .Timeout = wsTimeOut
                 .InitializeLifetimeService()
@@ -353,6 +360,7 @@ Public Class NFeWebService200
             With wsNFeConsultaCadastro200
                 .nfeCabecMsgValue = _nfeCabecMsg
                 .Url = angNFeXMLGen.WebServices.Url("ConsultaCadastro")
+                .ClientCertificates.Clear()
                 .ClientCertificates.Add(NFeCertificado.oCertificado)
                 .Timeout = wsTimeOut
                 .InitializeLifetimeService()
