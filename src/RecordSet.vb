@@ -198,6 +198,7 @@ Public Class clsRecordSet
         ''' </summary>
         Public Sub Open(ByVal ConnectionString As String, ByVal Password As String)
 
+            If myConnection Is Nothing Then myConnection = New SQLiteConnection
             Select Case myConnection.State
                 Case ConnectionState.Executing
                     Exit Sub
@@ -229,6 +230,9 @@ Public Class clsRecordSet
                 ' Double spaces are collapsed because GetTableName and GetWhereUsed split the
                 ' query on single spaces to find keywords.
                 QueryString = Query.Replace("  ", " ")
+                Do While QueryString.Contains("  ")
+                    QueryString = QueryString.Replace("  ", " ")
+                Loop
                 TableName = GetTableName()
                 WhereUsed = GetWhereUsed()
                 myDA = New SQLiteDataAdapter(QueryString, myConnection)
@@ -349,7 +353,7 @@ Public Class clsRecordSet
 
             GetWhereUsed = ""
             For intCounter = 0 To tmpSplit.Length - 1
-                If Started Then GetWhereUsed = GetWhereUsed & " " & tmpSplit(intCounter)
+                If Started AndAlso tmpSplit(intCounter).ToLower <> "order" AndAlso tmpSplit(intCounter).ToLower <> "limit" Then GetWhereUsed = GetWhereUsed & " " & tmpSplit(intCounter)
                 Select Case tmpSplit(intCounter).ToLower
                     Case "where"
                         Started = True
@@ -521,6 +525,7 @@ Public Class clsRecordSet
                 Dim dt As DataTable
                 Dim intCounter As Integer
 
+                If ExecuteReturn("SELECT name FROM sqlite_master WHERE type='table' AND name='sqlite_sequence'") Is Nothing Then Exit Sub
                 SQL = "SELECT seq FROM sqlite_sequence WHERE name=@name"
                 MyCommand = New SQLiteDataAdapter(SQL, myConnection)
                 MyCommand.SelectCommand.Parameters.AddWithValue("@name", TableName)
@@ -529,7 +534,7 @@ Public Class clsRecordSet
                 MyCommand.Fill(tmpDS, TableName)
                 dt = tmpDS.Tables(TableName)
                 For intCounter = 0 To arrFields.Count - 1
-                    If arrFields(intCounter)(2) = True Then arrFields(intCounter)(6) = dt.Rows(0).Item("seq")
+                    If arrFields(intCounter)(2) = True AndAlso dt.Rows.Count > 0 Then arrFields(intCounter)(6) = dt.Rows(0).Item("seq")
                 Next
 
             Catch ex As SQLiteException
