@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Globalization
+Imports System.Text.RegularExpressions
 
 Public Class angDataBase
 
@@ -56,7 +57,10 @@ Public Class angDataBase
             Dim SQL As String = ""
             command = cnn.CreateCommand
             command.CommandText = _SQL
-            If command.ExecuteReader.HasRows = False Then
+            Dim leitor As OleDbDataReader = command.ExecuteReader
+            Dim temLinhas As Boolean = leitor.HasRows
+            leitor.Close()
+            If temLinhas = False Then
                 SQL = SQLInsert()
             Else
                 SQL = SQLUpdate()
@@ -77,8 +81,9 @@ Public Class angDataBase
     End Sub
     Public Shared Sub Insert()
 
-        Dim SQL As String = SQLInsert.ToString
+        Dim SQL As String = ""
         Try
+            SQL = SQLInsert.ToString
 
             Dim command As New OleDbCommand
             command = cnn.CreateCommand
@@ -110,16 +115,16 @@ Public Class angDataBase
             If sql.Trim <> String.Empty Then
                 Return "INSERT INTO " & _TableName & "(" & sql.Substring(1) & ") VALUES(" & (valor.Substring(1) & ")")
             Else
-                Return "{Fields.NotFound}"
+                Throw New InvalidOperationException("{Fields.NotFound}")
             End If
         Catch ex As Exception
-            Return "{Fields.Error}"
+            Throw
         End Try
     End Function
     Private Shared Function SQLUpdate() As String
         Try
             Dim sql As String = ""
-            Dim _array As Array = _SQL.Split("W")
+            Dim _array As Array = New Regex("\bW(?=HERE\b)", RegexOptions.IgnoreCase).Split(_SQL, 2)
             'Criando meta dados
             For I As Integer = 0 To _Fields - 1
                 With DBFields(I)
@@ -139,10 +144,10 @@ Public Class angDataBase
             If sql.Trim <> String.Empty Then
                 Return "UPDATE " & _TableName & " SET " & (sql.Substring(1) & " WHERE " & _array(1).ToString.Substring(4))
             Else
-                Return "{Fields.NotFound}"
+                Throw New InvalidOperationException("{Fields.NotFound}")
             End If
         Catch ex As Exception
-            Return "{Fields.Error}"
+            Throw
         End Try
 
     End Function
@@ -165,7 +170,7 @@ Public Class angDataBase
     Public Shared Sub Delete()
         Try
             Dim command As New OleDbCommand
-            Dim _array As Array = _SQL.Split("W")
+            Dim _array As Array = New Regex("\bW(?=HERE\b)", RegexOptions.IgnoreCase).Split(_SQL, 2)
             command = cnn.CreateCommand
             command.CommandText = "DELETE FROM " & _TableName & " WHERE " & _array(1).ToString.Substring(4)
             command.ExecuteNonQuery()
@@ -209,7 +214,7 @@ Public Class angDataBase
 
 
             Catch ex As Exception
-
+                Throw
             End Try
         End Sub
         Public Shared Function GetValue(ByVal Nome As String) As Object
