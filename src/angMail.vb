@@ -20,6 +20,7 @@ Public Class angMail
     Private PNU As Integer = 110
 
     Private lstMails As New ArrayList
+    Private emailSalvo As Boolean = False
 
 #Region "PROPERTIES"
 
@@ -73,9 +74,10 @@ Public Class angMail
 #Region "Methods"
 
     Function ConnectSSL() As Integer
+        Dim connection As TcpClient = Nothing
         Try
 
-            Dim connection As TcpClient
+            Dim salvos As New List(Of Int16)
             connection = New TcpClient()
             Dim line As String
             Dim parts() As String
@@ -142,9 +144,9 @@ Public Class angMail
 
                     While message <> "."
 
-                        ' A line containing "-ERR" anywhere stops reading this message, and what
+                        ' A closed connection stops reading this message, and what
                         ' was read so far is still saved.
-                        If (message.IndexOf("-ERR") <> -1) Then
+                        If message Is Nothing Then
                             Exit While
                         End If
 
@@ -163,13 +165,14 @@ Public Class angMail
 
                     If messages.Trim <> String.Empty Then
                         SalvarEmail(messages)
+                        If emailSalvo Then salvos.Add(index)
                     End If
 
                 Next
 
-                ' Every number from 1 to the count is marked, whether or not it was saved; POP3
+                ' Only the numbers whose message was saved are marked; POP3
                 ' removes marked messages only when QUIT ends the session.
-                For index As Int16 = 1 To length
+                For Each index As Int16 In salvos
 
                     sslWriter.WriteLine("DELE " & index)
                     sslWriter.Flush()
@@ -184,15 +187,18 @@ Public Class angMail
 
         Catch ex As Exception
             modFuncoes.SendError(ex.Message, ex.StackTrace, False, "", "", "")
+        Finally
+            If connection IsNot Nothing Then connection.Close()
         End Try
 
     End Function
 
     Function Connect() As Integer
 
+        Dim connection As TcpClient = Nothing
         Try
 
-            Dim connection As TcpClient
+            Dim salvos As New List(Of Int16)
             connection = New TcpClient()
             Dim line As String
             Dim parts() As String
@@ -250,7 +256,7 @@ Public Class angMail
 
                     While message <> "."
 
-                        If (message.IndexOf("-ERR") <> -1) Then
+                        If message Is Nothing Then
                             Exit While
                         End If
 
@@ -268,11 +274,11 @@ Public Class angMail
 
                     If messages.Trim <> String.Empty Then
                         SalvarEmail(messages)
-                        length += 1
+                        If emailSalvo Then salvos.Add(index)
                     End If
                 Next
 
-                For index As Int16 = 1 To length
+                For Each index As Int16 In salvos
 
                     writer.WriteLine("DELE " & index)
                     writer.Flush()
@@ -286,11 +292,14 @@ Public Class angMail
 
         Catch ex As Exception
             modFuncoes.SendError(ex.Message, ex.StackTrace, False, "", "", "")
+        Finally
+            If connection IsNot Nothing Then connection.Close()
         End Try
 
     End Function
 
     Private Sub SalvarEmail(Content As String)
+        emailSalvo = False
         Try
             ' A message saved within the same second, or twelve hours later with "hh", gets "_1",
             ' then "_2", rather than overwriting.
@@ -305,6 +314,7 @@ Public Class angMail
             sw.Write(Content)
             sw.Close()
             sw = Nothing
+            emailSalvo = True
         Catch ex As Exception
             modFuncoes.SendError(ex.Message, ex.StackTrace, False, "", "", "")
         End Try
@@ -367,8 +377,9 @@ Public Class angMail
                         ' and "A.XML" does not.
                         If sAttachmentName.FileName.ToString.IndexOf(".xml") > -1 Then
                             Dim attachmentFile As String = NomeAnexo(sAttachmentName.FileName.ToString)
-                            If attachmentFile <> "" Then
-                                sAttachmentName.SaveToFile(CreateDateDir() & attachmentFile)
+                            Dim dateDir As String = CreateDateDir()
+                            If attachmentFile <> "" AndAlso dateDir <> "" Then
+                                sAttachmentName.SaveToFile(dateDir & attachmentFile)
                                 savedFl = True
                             End If
                         End If

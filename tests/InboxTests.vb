@@ -57,7 +57,7 @@ Public Class InboxTests
         Try
             Entregar("1", "35261211222333000181550010000001011000007077-nfe.xml")
             Entregar("2", "35261211222333000181550010000001021000007147-procNFe.xml")
-            Entregar("3", "danfe.pdf")
+            Entregar("3-ERRATA", "danfe.pdf")
             Assert.Equal(0, FecharDialogos(Sub() frm.CmdDownload.PerformClick()))
             Assert.Equal({"35261211222333000181550010000001011000007077-nfe.xml", "35261211222333000181550010000001021000007147-procNFe.xml"},
                          Directory.GetFiles(strAnexos).Select(Function(a) Path.GetFileName(a)).OrderBy(Function(a) a))
