@@ -309,7 +309,7 @@ Partial Public Class angNFeXMLGen
             'importar todas as variaveis {@[a].[definidas]} dentro do strTemplate
             For rNumero = 0 To lstVariaveis.Count - 1
                 strSQLVar = "{@" & lstVariaveis.Item(rNumero)(0) & "}"
-                If strMacro.IndexOf(strSQLVar) > 0 Then
+                If strMacro.IndexOf(strSQLVar) >= 0 Then
                     'importar valor da variavel pelo getVar(x){y}, onde y eh a variavel, ex -> {@0}
                     Dim fg As String = GetVal(strSQLVar)
                     strMacro = Replace(strMacro, strSQLVar, fg)
@@ -344,6 +344,7 @@ Partial Public Class angNFeXMLGen
     Private Function GeraXMLSEFAZ(ByVal strTemplate As String) As Boolean
         Dim strSQL As String = String.Empty
         Dim i As Integer
+        Dim rstData As New Recordset
 
         Try
             'buscar geracao do XML da SEFAZ/WebService
@@ -352,8 +353,6 @@ Partial Public Class angNFeXMLGen
             'que contém a tag ou o grupo de tags da SEFAZ
             'se o name for um grupo, é encapsulado os campos abaixo, compondo tags filhas
             'ver nas classes o que fazer...
-
-            Dim rstData As New Recordset
 
             Gatilhos.Search.Item(strTemplate)
             strSQL = SQL(Gatilhos.Search.strSQL, False)
@@ -403,6 +402,7 @@ Partial Public Class angNFeXMLGen
             '---------------- FIM TRANSFORMACOES ------------------
             Return True
         Catch ex As Exception
+            If (rstData.State And ObjectStateEnum.adStateOpen) = ObjectStateEnum.adStateOpen Then rstData.Close()
             OnSQLFase(strTemplate, _
                         OnSQLTypes.on_create_error, _
                         "1.1", _
@@ -423,7 +423,9 @@ Partial Public Class angNFeXMLGen
             strInputValue = Replace(strInputValue, vbCrLf, " ")
             strInputValue = Replace(strInputValue, vbCr, " ")
             strInputValue = Replace(strInputValue, vbLf, " ")
-            strInputValue = Replace(strInputValue, "  ", " ")
+            Do While InStr(strInputValue, "  ") > 0
+                strInputValue = Replace(strInputValue, "  ", " ")
+            Loop
             strInputValue = Trim(strInputValue)
             strOutValue = String.Empty
 
