@@ -144,10 +144,10 @@ Partial Public Class angNFeXMLGen
             dt = mySQLite.QueryDataTable("SELECT * FROM variaveis ORDER BY lower(nome_variavel) ASC")
             For i = 0 To dt.Rows.Count - 1
 
-                Dim strNomeVariavel As String = dt.Rows(i).Item("nome_variavel")
-                Dim strValorVariavel As String = dt.Rows(i).Item("valor")
-                Dim strDescricaoVariavel As String = dt.Rows(i).Item("descricao")
-                Dim strTipoVariavel As String = dt.Rows(i).Item("tipo")
+                Dim strNomeVariavel As String = ModFuncoes.TrataNull(dt.Rows(i).Item("nome_variavel"), TypeCode.String, "")
+                Dim strValorVariavel As String = ModFuncoes.TrataNull(dt.Rows(i).Item("valor"), TypeCode.String, "")
+                Dim strDescricaoVariavel As String = ModFuncoes.TrataNull(dt.Rows(i).Item("descricao"), TypeCode.String, "")
+                Dim strTipoVariavel As String = ModFuncoes.TrataNull(dt.Rows(i).Item("tipo"), TypeCode.String, "")
                 Dim strMascaraVariavel As String = ModFuncoes.TrataNull(dt.Rows(i).Item("mascara"), TypeCode.String, "")
 
                 Dim lstTemp As String() = {strNomeVariavel, strValorVariavel, strDescricaoVariavel, strTipoVariavel, strMascaraVariavel}
@@ -286,7 +286,7 @@ Partial Public Class angNFeXMLGen
             strNomeCertificado = GetConfig("certificado.nome")
         End If
 
-        If Trim(strNomeCertificado) = "" Then
+        If Trim(strNomeCertificado) = "" OrElse strNomeCertificado = "{ConfigNotFound}" Then
             SendError("Não há um certificado selecionado!", "LoadCertificado()", blnSilentModeError, "", "", "")
             Exit Sub
         End If
@@ -398,6 +398,8 @@ Partial Public Class angNFeXMLGen
                 Throw New Exception(ex.Message)
             End If
         Finally
+            If Rs IsNot Nothing AndAlso Rs.State <> ObjectStateEnum.adStateClosed Then Rs.Close()
+            If New_Cnn IsNot Nothing AndAlso New_Cnn.State <> ObjectStateEnum.adStateClosed Then New_Cnn.Close()
             New_Cnn = Nothing
         End Try
 
@@ -419,9 +421,9 @@ Partial Public Class angNFeXMLGen
                     Return strSQLInput
                 Case Else
                     'Pegando cabeçalho as consulta
-                    intNextFromWordPosition = InStr(strSQLInput, "FROM") + 3
+                    intNextFromWordPosition = InStr(strSQLInput, "FROM")
                     If intNextFromWordPosition > 0 Then
-                        strTriggerHead = strSQLInput.Substring(0, intNextFromWordPosition)
+                        strTriggerHead = strSQLInput.Substring(0, intNextFromWordPosition + 3)
                         strSQLInput = strSQLInput.Replace(strTriggerHead, "{:strTriggerHead:}")
                     End If
             End Select
