@@ -476,7 +476,7 @@ Partial Public Class angNFeXMLGen
                             .LoadXml(XMLEnv)
                             Secao = .GetElementsByTagName("chNFe").Item(0).InnerText
                         End If
-                        Secao &= "-sit"
+                        Secao &= "-can"
                     Case "retInutNFe"
                         .LoadXml(XMLEnv)
                         Secao = .GetElementsByTagName("infInut").Item(0).Attributes("Id").Value.Replace("ID", "")

@@ -259,6 +259,7 @@ Public Class MotorTests
         Processar(frm, enviar:=True, atualizar:=True)
         Assert.Equal("101", ClienteValor("SELECT retorno FROM pedidos WHERE gatilho = '{NFeCancela}'"))
         Assert.Equal("cancNFe", Carregar(Arquivos("*_v2.00_procCancNFe.xml").Single).DocumentElement.FirstChild.Name)
+        Assert.Single(Arquivos(chaves(0) & "-can.xml"))
         Assert.Single(Arquivos("*_v2.00_procCancNFe.xml", strProtocolos))
         Assert.Single(Arquivos("35261122233300018155001000000300000000304-inu.xml"))
         Assert.Equal("inutNFe", Carregar(Arquivos("*_v2.00_procInutNFe.xml").Single).DocumentElement.FirstChild.Name)
