@@ -308,9 +308,9 @@ Partial Public Class angNFeXMLGen
 
         Try
 
-            ' Only strings that are wholly a "{@...}" token, or that contain "{@" after the first
-            ' character, are processed. Anything else is returned as is.
-            If Valor Like "{@*}" Or Valor.IndexOf("{@") > 0 Then
+            ' Only strings that are wholly a "{@...}" token, or that contain "{@" at any
+            ' position, are processed. Anything else is returned as is.
+            If Valor Like "{@*}" Or Valor.IndexOf("{@") >= 0 Then
                 For intIndex = 0 To lstVariaveis.Count - 1
                     strVarNome = "{@" & lstVariaveis(intIndex)(0) & "}"
                     strNewNome = lstVariaveis(intIndex)(1)
@@ -603,11 +603,12 @@ Partial Public Class angNFeXMLGen
 
                     Dim i As Integer
 
-                    For i = 0 To intListUbound
+                    For i = 0 To intListUbound - 1
                         ' The parent is the first entry whose strID equals the selected entry's
                         ' strPai.
                         If lstCampos(i).strID = lstCampos(intItemFound).strPai Then Exit For
                     Next
+                    If i = intListUbound Then Return "{NotFound}"
                     Return lstCampos(i).strNome
                 End Get
             End Property
@@ -618,9 +619,10 @@ Partial Public Class angNFeXMLGen
 
                     Dim i As Integer
 
-                    For i = 0 To intListUbound
+                    For i = 0 To intListUbound - 1
                         If lstCampos(i).strID = lstCampos(intItemFound).strPai Then Exit For
                     Next
+                    If i = intListUbound Then Return "{NotFound}"
                     Return lstCampos(i).strOcor
                 End Get
             End Property
