@@ -192,6 +192,7 @@ Partial Public Class angNFeXMLGen
 
         Public Shared Sub Clear()
             'reset
+            intListUbound = 0
             ReDim lstTriggers(0)
         End Sub
 
