@@ -432,10 +432,10 @@ Sair:
     ''' other column is ignored.
     ''' </summary>
     Private Function EnviaEmails(ByVal strTemplate As String) As Boolean
+        Dim rs1 As New ADODB.Recordset
         Try
 
             Dim i As Integer
-            Dim rs1 As New ADODB.Recordset
             Dim strSQL As String = ""
             Dim strMsgBody As String = ""
             Dim strMsgSubject As String = ""
@@ -457,22 +457,22 @@ Sair:
 
                         Select Case rs1.Fields(i).Name
                             Case "{mail.subject}"
-                                strMsgSubject = rs1.Fields(i).Value
+                                strMsgSubject = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
                             Case "{mail.body}"
                                 strMsgBody = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
                             Case "{mail.from.mail}"
-                                strMsgFromMail = rs1.Fields(i).Value
+                                strMsgFromMail = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
                             Case "{mail.from.Name}"
-                                strMsgFromName = rs1.Fields(i).Value
+                                strMsgFromName = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
                             Case "{mail.to}"
-                                strMsgToMail = rs1.Fields(i).Value
+                                strMsgToMail = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
                             Case "{mail.cc}"
-                                strMsgCC = rs1.Fields(i).Value
+                                strMsgCC = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
                             Case "{mail.bcc}"
-                                strMsgBCC = rs1.Fields(i).Value
+                                strMsgBCC = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
                                 'valores adicionais
                             Case "{mail.numero.protocolo}"
-                                strNumProtocolo = rs1.Fields(i).Value
+                                strNumProtocolo = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
 
                             Case "{mail.tipo.anexo}"
                                 strTipoAnexo = TrataNull(rs1.Fields(i).Value, TypeCode.String, "")
@@ -491,6 +491,7 @@ Sair:
             rs1.Close()
             Return True
         Catch ex As Exception
+            If (rs1.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs1.Close()
             OnSQLFase(strTemplate, OnSQLTypes.on_send_error, "3.1", "Erro ao enviar e-mail no gatilho [" & strTemplate & "]", ex.Message, "")
             SendError(ex.Message, ex.StackTrace, blnSilentModeError, "", "", "")
             Return False
@@ -515,9 +516,9 @@ Sair:
     ''' entry that MailAddress rejects, and the whole mail fails.
     ''' </summary>
     Private Sub SendMail(ByVal Subject As String, ByVal Body As String, ByVal FromMail As String, ByVal FromName As String, ByVal recepient As String, ByVal bcc As String, ByVal cc As String, ByVal NumProt As String, ByVal TipoAnexo As String)
+        Dim MyMail As New System.Net.Mail.MailMessage
         Try
 
-            Dim MyMail As New System.Net.Mail.MailMessage
             Dim EndMsgBody As String = ""
             Dim EndMsgSubj As String = ""
             Dim arrAddTo As Array = Split(recepient, ";", , CompareMethod.Binary)
@@ -605,6 +606,7 @@ Sair:
             MyMail.Dispose()
 
         Catch ex As Exception
+            MyMail.Dispose()
             Throw New Exception(ex.Message)
         End Try
     End Sub
@@ -674,7 +676,7 @@ Sair:
     ''' <summary>
     ''' Searches only the first level of subfolders under the repository, not the root itself, and
     ''' returns the first match found. Protocol "123" gives the pattern 123*proc*.xml. An empty
-    ''' protocol matches any proc file. Nothing found, or an error, gives "".
+    ''' protocol finds nothing. Nothing found, or an error, gives "".
     ''' </summary>
     Private Function RetornaPathProtocolo(ByVal Protocolo As String) As String
         Try
@@ -682,6 +684,8 @@ Sair:
             Dim strCaminhoServer As String = GetConfig("caminhos.repositorio")
             strCaminhoServer = FolderPattern(strCaminhoServer)
             Dim strCaminhoFinal As String = Format(Now, "yyyyMM")
+
+            If Protocolo.Trim = String.Empty Then Return ""
 
             tmpPtype = "*proc*.xml"
 

@@ -67,7 +67,7 @@ UPDATE gatilhos SET consulta_sql = 'SELECT '''' AS "{/consReciNFe}", ''http://ww
   on_receive = 'UPDATE nfe SET situacao = ''{/retConsReciNFe/protNFe/infProt/cStat}'', chave = ''{/retConsReciNFe/protNFe/infProt/chNFe}'', protocolo = ''{protocolo}'' WHERE recibo = ''{@recibo}''' WHERE nome_gatilho = 'NFeConsulta';
 UPDATE gatilhos SET on_receive = 'UPDATE pedidos SET retorno = ''{/retEnvEvento/retEvento/infEvento/cStat}'' WHERE chave = ''{@chave}''' WHERE nome_gatilho = 'NFeRecepcaoEvento';
 UPDATE gatilhos SET consulta_sql = 'SELECT ''Nota '' || protocolo AS "{mail.subject}", ''Obrigado pela compra.'' AS "{mail.body}", ''repro@localhost'' AS "{mail.from.mail}",
-  ''RePro'' AS "{mail.from.Name}", ''cliente@localhost'' AS "{mail.to}", '''' AS "{mail.cc}", '''' AS "{mail.bcc}", protocolo AS "{mail.numero.protocolo}",
+  ''RePro'' AS "{mail.from.Name}", ''cliente@localhost'' AS "{mail.to}", NULL AS "{mail.cc}", '''' AS "{mail.bcc}", protocolo AS "{mail.numero.protocolo}",
   ''XML;PDF'' AS "{mail.tipo.anexo}" FROM pedidos WHERE gatilho = ''{EnviarEmail}''',
   on_send = 'UPDATE pedidos SET retorno = ''enviado'' WHERE protocolo IS NOT NULL',
   on_send_error = 'UPDATE pedidos SET retorno = ''{err.cod}|{err.det}'' WHERE protocolo IS NOT NULL' WHERE nome_gatilho = 'EnviarEmail';
