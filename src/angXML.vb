@@ -136,10 +136,12 @@ Public Class angXML
                 TmpName = .DocumentElement.ChildNodes(i).Name
                 StringXML = Replace(StringXML, "<" & TmpName & " ", "{:" & TmpName & ": ")
                 StringXML = Replace(StringXML, "</" & TmpName & ">", "{:" & TmpName & ":}")
-                For X = 0 To .DocumentElement.ChildNodes(i).Attributes.Count - 1
-                    TmpAttr = .DocumentElement.ChildNodes(i).Attributes(X).Name
-                    StringXML = Replace(StringXML, " " & TmpAttr & "=", " {att:" & TmpAttr & ":}=")
-                Next
+                If .DocumentElement.ChildNodes(i).Attributes IsNot Nothing Then
+                    For X = 0 To .DocumentElement.ChildNodes(i).Attributes.Count - 1
+                        TmpAttr = .DocumentElement.ChildNodes(i).Attributes(X).Name
+                        StringXML = Replace(StringXML, " " & TmpAttr & "=", " {att:" & TmpAttr & ":}=")
+                    Next
+                End If
             Next
         End With
 
@@ -218,7 +220,7 @@ Public Class angXML
                 strTag = LastTag(strXPath)
 
                 '----------CRIA O XML A SER INSERIDO-------------
-                strGroup = "/" & strTag
+                strGroup = strXPath
 
                 If strGroup.Trim() <> String.Empty Then
                     strXMLOut = strXMLOut.Replace("{:" & strGroup & ":}", strValue & vbCrLf & "{:" & strGroup & ":}")
@@ -229,6 +231,7 @@ Public Class angXML
                 AddGroups(strTag, strXPath, False)
 
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
@@ -240,7 +243,7 @@ Public Class angXML
 
                 '----------PEGA A ULTIMO NODE DO XPATH------------
                 strTag = LastTag(strXPath)
-                strGroup = strXPath.Replace("/" & strTag, "")
+                strGroup = strXPath.Substring(0, Math.Max(strXPath.LastIndexOf("/"), 0))
                 strTags = StrDup(TabSpaces(strGroup), vbTab) & "<" & strTag & " {att:" & strXPath & ":}>" & vbCrLf & "{:" & strXPath & ":}" & vbCrLf & StrDup(TabSpaces(strGroup), vbTab) & "</" & strTag & ">"
 
 
@@ -260,6 +263,7 @@ Public Class angXML
                 AddGroups(strTag, strXPath, SuperessIfEmpty)
 
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
@@ -271,7 +275,7 @@ Public Class angXML
 
                 '----------PEGA A ULTIMO NODE DO XPATH------------
                 strTag = LastTag(strXPath)
-                strGroup = strXPath.Replace("/" & strTag, "")
+                strGroup = strXPath.Substring(0, Math.Max(strXPath.LastIndexOf("/"), 0))
 
                 '----------CRIA O XML A SER INSERIDO-------------
                 strValue = TrataParser(strValue, CBool(blnUseCDATA))
@@ -300,6 +304,7 @@ Public Class angXML
                 lstTags.Add(strXPath)
 
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
@@ -311,7 +316,7 @@ Public Class angXML
 
                 '----------PEGA A ULTIMO NODE DO XPATH-------------
                 strTag = LastTag(strXPath)
-                strGroup = strXPath.Replace("/" & strTag, "")
+                strGroup = strXPath.Substring(0, Math.Max(strXPath.LastIndexOf("/"), 0))
 
 
                 strValue = TrataParser(strValue, False)
@@ -326,6 +331,7 @@ Public Class angXML
                 End If
 
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
