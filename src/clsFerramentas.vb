@@ -22,6 +22,7 @@ Public Class clsFerramentas
         Public Function FileRead(ByRef FilePath As String) As String
             Dim sr As New System.IO.StreamReader(FilePath, System.Text.Encoding.Default)
             Dim myVar As String = sr.ReadToEnd()
+            sr.Close()
             Return myVar
         End Function
 
@@ -105,7 +106,7 @@ Public Class clsFerramentas
                         Return ""
                     End If
                 Catch ex As Exception
-                    Return "" & ex.Message
+                    Return ""
                 End Try
             End Function
 
@@ -115,7 +116,7 @@ Public Class clsFerramentas
                         Return ""
                     Else
                         Dim Convertido() As Byte = Convert.FromBase64String(Base64)
-                        Dim Result As String = System.Text.Encoding.ASCII.GetString(Convertido)
+                        Dim Result As String = System.Text.Encoding.Default.GetString(Convertido)
                         Return Result
                     End If
                 Catch ex As Exception
@@ -181,11 +182,12 @@ Public Class clsFerramentas
                 Dim leftColumnWidth = 0
 
                 Dim pen As Pen = New Pen(Brushes.Black)
-                graphics.FillRectangle(New SolidBrush(SystemColors.Control), cellBounds)
-                graphics.DrawLine(New Pen(New SolidBrush(SystemColors.ControlDark)), cellBounds.Left, cellBounds.Bottom - 1, cellBounds.Right, cellBounds.Bottom - 1)
+                graphics.FillRectangle(SystemBrushes.Control, cellBounds)
+                graphics.DrawLine(SystemPens.ControlDark, cellBounds.Left, cellBounds.Bottom - 1, cellBounds.Right, cellBounds.Bottom - 1)
+                pen.Dispose()
 
                 If Me.ColumnIndex = m_nRightColumn Then
-                    graphics.DrawLine(New Pen(New SolidBrush(SystemColors.ControlDark)), cellBounds.Right - 1, cellBounds.Top, cellBounds.Right - 1, cellBounds.Bottom)
+                    graphics.DrawLine(SystemPens.ControlDark, cellBounds.Right - 1, cellBounds.Top, cellBounds.Right - 1, cellBounds.Bottom)
                 End If
 
                 Dim rectF As RectangleF = RectangleF.Empty
@@ -204,7 +206,10 @@ Public Class clsFerramentas
 
                 Dim cellString = Me.OwningRow.Cells(m_nLeftColumn).Value.ToString()
                 rectF = New RectangleF(cellBounds.Left - leftColumnWidth, cellBounds.Top, rightColumnWidth, cellBounds.Height)
-                graphics.DrawString(cellString, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, rectF, strFormat)
+                Using fnt As New Font("Arial", 10, FontStyle.Regular)
+                    graphics.DrawString(cellString, fnt, Brushes.Black, rectF, strFormat)
+                End Using
+                strFormat.Dispose()
 
             Catch ex As Exception
                 Trace.WriteLine(ex.ToString())
@@ -304,7 +309,6 @@ Public Class clsFerramentas
                                     angXML.Add.Tag(strMainNode + "/valor", ctrl.Text, False)
                                 End If
                             ElseIf TypeOf ctrl Is RichTextBox Then
-                                CType(ctrl, RichTextBox).Text = String.Empty
                             ElseIf TypeOf ctrl Is MivirexTextBox Then
                                 angXML.Add.Group(strMainNode, False)
                                 angXML.Add.Att(strMainNode + "/tipo", "MivirexTextBox")
@@ -320,13 +324,15 @@ Public Class clsFerramentas
                             ElseIf TypeOf ctrl Is MivirexComboBox Then
                                 angXML.Add.Group(strMainNode, False)
                                 angXML.Add.Att(strMainNode + "/tipo", "TextBox")
+                                angXML.Add.Att(strMainNode + "/nome", ctrl.Name)
+                                angXML.Add.Att(strMainNode + "/enabled", ctrl.Enabled.ToString)
                                 angXML.Add.Tag(strMainNode + "/valor", CType(ctrl, MivirexComboBox).SelectedIndex.ToString, False)
                             ElseIf TypeOf ctrl Is CheckBox Then
                                 angXML.Add.Group(strMainNode, False)
                                 angXML.Add.Att(strMainNode + "/tipo", "CheckBox")
                                 angXML.Add.Att(strMainNode + "/nome", ctrl.Name)
                                 angXML.Add.Att(strMainNode + "/enabled", ctrl.Enabled.ToString)
-                                angXML.Add.Tag(strMainNode + "/valor", CType(CheckState.Unchecked, CheckState).ToString, False)
+                                angXML.Add.Tag(strMainNode + "/valor", CType(ctrl, CheckBox).CheckState.ToString, False)
                             ElseIf TypeOf ctrl Is MivirexGridView Then
                             ElseIf TypeOf ctrl Is TextBox Then
                                 angXML.Add.Group(strMainNode, False)
@@ -371,7 +377,7 @@ Public Class clsFerramentas
                                     ctrl.Enabled = Enabled
                                 End If
                             ElseIf TypeOf ctrl Is CheckBox Then
-                                CType(ctrl, CheckBox).CheckState = IIf(Value = "", CheckState.Checked, CheckState.Unchecked)
+                                CType(ctrl, CheckBox).CheckState = IIf(Value = CheckState.Checked.ToString, CheckState.Checked, CheckState.Unchecked)
                                 If EnabledState_ Then
                                     ctrl.Enabled = Enabled
                                 End If
@@ -430,11 +436,11 @@ Public Class clsFerramentas
             For i = 0 To arrFields.Count - 1
                 If arrFields(i)(0) = FieldName Then
                     If Value IsNot DBNull.Value Then
-                        If (arrFields(i)(2) = ADODB.DataTypeEnum.adBigInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adInteger) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adNumeric) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adSmallInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adTinyInt) Then
+                        If (arrFields(i)(2) = ADODB.DataTypeEnum.adBigInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adInteger) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adSmallInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adTinyInt) Then
                             StValue = CType(Value, Int32)
                         ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adCurrency Then
-                            StValue = CType(Value, Single)
-                        ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adDecimal Then
+                            StValue = CType(Value, Decimal)
+                        ElseIf (arrFields(i)(2) = ADODB.DataTypeEnum.adDecimal) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adNumeric) Then
                             StValue = CType(Value, Decimal)
                         ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adDouble Then
                             StValue = CType(Value, Double)
@@ -585,7 +591,7 @@ Public Class clsFerramentas
             Dim WhereUsed_ As String = ""
 
             For i = 0 To _parts.Length - 1
-                If blnChange Then
+                If blnChange And _parts(i).ToLower <> "order" And _parts(i).ToLower <> "limit" Then
                     WhereUsed_ = WhereUsed_ & " " & _parts(i)
                 End If
                 Dim txt As String = _parts(i).ToLower
@@ -633,7 +639,7 @@ Public Class clsFerramentas
                     FieldString = FieldString & ", " & arrFields(i)(0)
                     If (arrFields(i)(1) IsNot DBNull.Value) Then
                         If (arrFields(i)(2) = ADODB.DataTypeEnum.adBigInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adInteger) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adNumeric) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adSmallInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adTinyInt) Then
-                            ValuesString = ValuesString & ", " & arrFields(i)(1).ToString
+                            ValuesString = ValuesString & ", " & arrFields(i)(1).ToString.Replace(",", ".")
                         ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adCurrency Then
                             ValuesString = ValuesString & ", " & arrFields(i)(1).ToString.Replace(",", ".")
                         ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adDecimal Then
@@ -672,7 +678,7 @@ Public Class clsFerramentas
                 If arrFields(i)(3) = True Then
                     If arrFields(i)(1) IsNot DBNull.Value Then
                         If (arrFields(i)(2) = ADODB.DataTypeEnum.adBigInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adInteger) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adNumeric) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adSmallInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adTinyInt) Then
-                            UpdateString = UpdateString & ", " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
+                            UpdateString = UpdateString & ", " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString.Replace(",", ".")
                         ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adCurrency Then
                             UpdateString = UpdateString & ", " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString.Replace(",", ".")
                         ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adDecimal Then
@@ -711,23 +717,23 @@ Public Class clsFerramentas
             For i = 0 To arrFields.Count - 1
                 If arrFields(i)(4) = True Then
                     If (arrFields(i)(2) = ADODB.DataTypeEnum.adBigInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adInteger) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adNumeric) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adSmallInt) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adTinyInt) Then
-                        WhereString = WhereString & "AND " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
+                        WhereString = WhereString & " AND " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
                     ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adCurrency Then
-                        WhereString = WhereString & "AND " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
+                        WhereString = WhereString & " AND " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
                     ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adDecimal Then
-                        WhereString = WhereString & "AND " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
+                        WhereString = WhereString & " AND " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
                     ElseIf arrFields(i)(2) = ADODB.DataTypeEnum.adDouble Then
-                        WhereString = WhereString & "AND " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
+                        WhereString = WhereString & " AND " & arrFields(i)(0) & "=" & arrFields(i)(1).ToString
                     ElseIf (arrFields(i)(2) = ADODB.DataTypeEnum.adDate) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adDBDate) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adDBTime) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adDBTimeStamp) Then
-                        WhereString = WhereString & "AND " & arrFields(i)(0) & "='" & arrFields(i)(1).ToString & "'"
+                        WhereString = WhereString & " AND " & arrFields(i)(0) & "='" & arrFields(i)(1).ToString & "'"
                     ElseIf (arrFields(i)(2) = ADODB.DataTypeEnum.adChar) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adLongVarChar) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adLongVarWChar) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adVarChar) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adVarWChar) Or (arrFields(i)(2) = ADODB.DataTypeEnum.adWChar) Then
-                        WhereString = WhereString & "AND " & arrFields(i)(0) & "='" & arrFields(i)(1).ToString.Replace("'", "''") & "'"
+                        WhereString = WhereString & " AND " & arrFields(i)(0) & "='" & arrFields(i)(1).ToString.Replace("'", "''") & "'"
                     Else
-                        WhereString = WhereString & "AND " & arrFields(i)(0) & "='" & arrFields(i)(1).ToString.Replace("'", "''") & "'"
+                        WhereString = WhereString & " AND " & arrFields(i)(0) & "='" & arrFields(i)(1).ToString.Replace("'", "''") & "'"
                     End If
                 End If
             Next
-            WhereString = Mid(WhereString, 2)
+            WhereString = Mid(WhereString, 6)
 
             Return WhereString
 
@@ -766,6 +772,7 @@ Public Class clsFerramentas
             MyUserStore.Open(Security.Cryptography.X509Certificates.OpenFlags.OpenExistingOnly)
             Dim MyCertificates As Security.Cryptography.X509Certificates.X509Certificate2Collection = MyUserStore.Certificates
             Dim MySigningCertificates As Security.Cryptography.X509Certificates.X509Certificate2Collection = MyCertificates.Find(Security.Cryptography.X509Certificates.X509FindType.FindBySubjectDistinguishedName, Certificate, False)
+            MyUserStore.Close()
             X509Cert = MySigningCertificates.Item(0)
             Dim MyXMLDoc As New XmlDocument()
             MyXMLDoc.PreserveWhitespace = True
@@ -785,12 +792,17 @@ Public Class clsFerramentas
             SignedXML.SigningKey = Key.PrivateKey
             Dim XMLReference As New Security.Cryptography.Xml.Reference()
             Dim xel As XmlElement
-            Dim attr As XmlAttributeCollection = Doc.GetElementsByTagName(Elemento).Item(0).Attributes
-            For Each attribute As XmlAttribute In attr
-                If attribute.Name = Atributo Then
-                    XMLReference.Uri = attribute.InnerText
-                End If
-            Next
+            Dim node As XmlNode = Doc.GetElementsByTagName(Elemento).Item(0)
+            If node Is Nothing Then
+                XMLReference.Uri = ""
+            Else
+                Dim attr As XmlAttributeCollection = node.Attributes
+                For Each attribute As XmlAttribute In attr
+                    If attribute.Name = Atributo Then
+                        XMLReference.Uri = "#" & attribute.InnerText
+                    End If
+                Next
+            End If
             Dim MyEnvelopedTransform As New Security.Cryptography.Xml.XmlDsigEnvelopedSignatureTransform()
             XMLReference.AddTransform(MyEnvelopedTransform)
             Dim MyC14NTransform As New Security.Cryptography.Xml.XmlDsigC14NTransform()
