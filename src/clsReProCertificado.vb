@@ -48,13 +48,14 @@ Public Class clsReProCertificado
 
     Private Function GetCertFileName() As String
 
-        Dim dialog As New OpenFileDialog()
+        Using dialog As New OpenFileDialog()
         dialog.Title = "Selecione um certificado válido!"
         dialog.Filter = "Arquivos de certificado (CER) *.cer|*.cer|Arquivos de certificado (PFX) *.pfx|*.pfx|Arquivos de certificado (P7B) *.p7b|*.p7b"
 
         dialog.ShowDialog()
 
         Return dialog.FileName
+        End Using
 
     End Function
 
