@@ -186,8 +186,8 @@ Public Class frmFerramentasChaves
     End Sub
 
     ''' <summary>
-    ''' GravarDados handles its own errors, so the form is cleared and the id reset even after a
-    ''' failed save.
+    ''' GravarDados clears the form and resets the id only after a successful save, so a failed
+    ''' save keeps them for another attempt.
     ''' </summary>
     Private Sub GravarRegistro()
         'Validações de formulário!
@@ -199,9 +199,6 @@ Public Class frmFerramentasChaves
 
         'Gravando dados
         GravarDados()
-
-        'Cancelando operação e limpando
-        CancelarOperacao()
 
     End Sub
 
@@ -256,6 +253,9 @@ Public Class frmFerramentasChaves
                     mySQLite.Execute(strSQL)
                 Next
             End With
+
+            'Cancelando operação e limpando
+            CancelarOperacao()
 
         Catch ex As Exception
             'Enviando erro para o desenvolvedor
@@ -436,6 +436,7 @@ Public Class frmFerramentasChaves
             End If
             If MsgBox("Deseja realmente apagar este item?", vbYesNo Or vbQuestion) = vbYes Then
                 .Rows.Remove(.CurrentRow)
+                SomaDigitos()
                 ItemCancelarOperacao()
             End If
         End With
