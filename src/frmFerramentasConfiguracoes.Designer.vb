@@ -1327,7 +1327,7 @@ Partial Class frmFerramentasConfiguracoes
         Me.txtTcpPort.Location = New System.Drawing.Point(118, 45)
         Me.txtTcpPort.Mascara = Nothing
         Me.txtTcpPort.MascaraPredefinida = RePro.MivirexTextBox.DataPreMask.Pesonalizada
-        Me.txtTcpPort.MaxLength = 4
+        Me.txtTcpPort.MaxLength = 5
         Me.txtTcpPort.Name = "txtTcpPort"
         Me.txtTcpPort.Size = New System.Drawing.Size(58, 20)
         Me.txtTcpPort.TabIndex = 1
