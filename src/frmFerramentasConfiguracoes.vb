@@ -96,6 +96,7 @@ Public Class frmFerramentasConfiguracoes
             Dim myX509Store As New X509Store(StoreName.My, certStoreLocation)
             ' OpenExistingOnly opens the personal store without creating it if it is missing.
             myX509Store.Open(OpenFlags.OpenExistingOnly)
+            Try
 
             ' Acquire a list of certificates store in X509Store object. 
             Dim myCertificateCollection As X509Certificate2Collection = myX509Store.Certificates
@@ -123,8 +124,8 @@ Public Class frmFerramentasConfiguracoes
                 strInfoAdic &= ("Simple Name             : {0}{1}" & myCertificate.GetNameInfo(X509NameType.SimpleName, True) & vbCrLf)
                 ' Display the signature algorithm
                 strInfoAdic &= ("Signature Algorithm     : {0}{1}" & myCertificate.SignatureAlgorithm.FriendlyName & vbCrLf)
-                ' Reading PrivateKey requires a certificate that holds one. Only
-                ' CryptographicException is caught here; any other exception goes to the caller.
+                ' Reading PrivateKey requires a certificate that holds one. Any exception here
+                ' is caught below and reported.
                 strInfoAdic &= ("Private Key             : {0}{1}" & myCertificate.PrivateKey.ToString & vbCrLf)
                 strInfoAdic &= ("Private Key             : {0}{1}" & myCertificate.PrivateKey.ToXmlString(False) & vbCrLf)
                 strInfoAdic &= ("Public Key              : {0}{1}" & myCertificate.PublicKey.Key.ToXmlString(False) & vbCrLf)
@@ -171,16 +172,21 @@ Public Class frmFerramentasConfiguracoes
                 myCertificate.Reset()
 
             Next
-            myX509Store.Close()
+            Finally
+                myX509Store.Close()
+            End Try
 
             txtCertInfoAdic.Text = strInfoAdic
             c.GetCertificate(strNomeCert)
 
         Catch expCrypto As System.Security.Cryptography.CryptographicException
-            ' On a cryptographic error the message goes only to the console, and txtCertInfoAdic
-            ' keeps its old text.
-            System.Console.WriteLine("Information could not be written out for this certificate.")
+            ' On a cryptographic error the message is shown to the user, and txtCertInfoAdic
+            ' is cleared.
+            txtCertInfoAdic.Text = ""
+            MsgBox("Information could not be written out for this certificate.", MsgBoxStyle.Exclamation)
 
+        Catch ex As Exception
+            SendError(ex.Message, ex.StackTrace, False, "", "", "")
         End Try
     End Sub
 
@@ -293,9 +299,9 @@ Public Class frmFerramentasConfiguracoes
         Try
 
             Dim crypt As New ClsCrypto
-            ' A stored value with fewer than four parts makes margem(n) throw below. The Catch
-            ' then runs, and none of the fields after the margins are loaded.
-            Dim margem As Array = Split(BuscaConfig("nfe.danfe.margens"), "x")
+            ' Three "x" are appended so the split always yields at least four parts; missing
+            ' margins load as empty text.
+            Dim margem As Array = Split(BuscaConfig("nfe.danfe.margens") & "xxx", "x")
 
             txtConnString.Text = BuscaConfig("conn.string")
             txtConnPassword.Text = crypt.DeCifra(BuscaConfig("conn.senha"))
@@ -357,7 +363,11 @@ Public Class frmFerramentasConfiguracoes
 
                 ' Image.FromFile keeps the file open for as long as bmp exists.
                 bmp = Drawing.Image.FromFile(strFilePath)
-                picLogotipo.Image = SetResolution(bmp, 72)
+                Try
+                    picLogotipo.Image = SetResolution(bmp, 72)
+                Finally
+                    bmp.Dispose()
+                End Try
 
             Else
 
@@ -556,7 +566,8 @@ Public Class frmFerramentasConfiguracoes
 
             End With
 
-            With New SmtpClient(mailSMTP)
+            Using smtpCliente As New SmtpClient(mailSMTP)
+            With smtpCliente
 
                 ' Credentials are set only when a user name is given; otherwise the client's
                 ' defaults apply.
@@ -575,14 +586,15 @@ Public Class frmFerramentasConfiguracoes
                 .Send(msgEmail)
 
             End With
-
-            ' The message is disposed only when sending succeeds.
-            msgEmail.Dispose()
+            End Using
 
             MsgBox("E-Mail enviado com sucesso!", MsgBoxStyle.Exclamation)
 
         Catch ex As Exception
             SendError(ex.Message, ex.StackTrace, False, "", "", "")
+        Finally
+            ' The message is disposed whether sending succeeds or fails.
+            msgEmail.Dispose()
         End Try
 
     End Sub
