@@ -217,8 +217,7 @@ Public Class frmFerramentasDANFEHomologar
             clsMD5 = New ClsCrypto
             cmdHomologar.Enabled = True
             ' Only the file name is stored. ValidarDANFES later looks for that name under
-            ' strAppPath\danfes, so an approved file kept elsewhere is reported as missing on the
-            ' next check.
+            ' strAppPath\danfes, so GravarDANFE copies a file chosen from another folder into it.
             txtModelo.Text = System.IO.Path.GetFileName(strFilePath)
             txtMD5.Text = clsMD5.GetMD5HashFromFile(strFilePath)
             gpbDados.Enabled = True
@@ -331,6 +330,11 @@ Public Class frmFerramentasDANFEHomologar
         Try
             ' The file name is the key. An existing row is updated, and modelo is set only when a
             ' new row is added.
+            Dim strDestino As String = strAppPath & "\danfes\" & txtModelo.Text
+            If Not String.Equals(System.IO.Path.GetFullPath(strFilePath), System.IO.Path.GetFullPath(strDestino), StringComparison.OrdinalIgnoreCase) Then
+                System.IO.Directory.CreateDirectory(strAppPath & "\danfes")
+                System.IO.File.Copy(strFilePath, strDestino, True)
+            End If
             mySQLite.Query("SELECT * FROM danfes WHERE modelo='" & txtModelo.Text.Replace("'", "''") & "'")
             If mySQLite.EOF Then
                 mySQLite.AddNew()
