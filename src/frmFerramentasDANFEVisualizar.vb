@@ -49,8 +49,8 @@ Public Class frmFerramentasDANFEVisualizar
     Dim strFldxEndereco As String = "xEndereco1"
 
     Private Sub ShowRel(ByVal XMLFilePath As String)
+        Dim myrep As New ReportDocument
         Try
-            Dim myrep As New ReportDocument
             Dim angDanfe As New angDANFE
             angDanfe.LoadConfig()
             angDanfe.XMLFilePath = XMLFilePath
@@ -70,7 +70,12 @@ Public Class frmFerramentasDANFEVisualizar
             End With
             With CrystalReportViewer1
                 .Visible = False
+                Dim oldRep As ReportDocument = TryCast(.ReportSource, ReportDocument)
                 .ReportSource = myrep
+                If oldRep IsNot Nothing AndAlso oldRep IsNot myrep Then
+                    oldRep.Close()
+                    oldRep.Dispose()
+                End If
                 ' In the Crystal viewer, Zoom(1) fits the page width; other values are read as a
                 ' percentage.
                 .Zoom(1)
@@ -78,6 +83,10 @@ Public Class frmFerramentasDANFEVisualizar
             End With
 
         Catch ex As Exception
+            If CrystalReportViewer1.ReportSource IsNot myrep Then
+                myrep.Close()
+                myrep.Dispose()
+            End If
             SendError(ex.Message, ex.StackTrace, False, "", "", "")
         End Try
     End Sub

@@ -142,6 +142,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
     End Class
 
     Public Class ReportDocument
+        Inherits System.ComponentModel.Component
         Private lstDetalhe As XElement
         Friend Largura As Integer = 11906
         Friend Altura As Integer = 16838
