@@ -42,7 +42,7 @@ Public Class frmGatilhosDinamicos
 
     Private Sub LerGatilho()
         Try
-            intIdGatilho = CInt(TrataNull(grdvGatilhosDyn.CurrentRowCel("id_gatilho"), TypeCode.Int16, ""))
+            intIdGatilho = CInt(TrataNull(grdvGatilhosDyn.CurrentRowCel("id_gatilho"), TypeCode.Int32, ""))
             mySQLite.Query("SELECT * FROM gatilhos WHERE id_gatilho=" & intIdGatilho & "")
             If Not mySQLite.EOF Then
                 txtNomeGatilho.Text = CStr(TrataNull(mySQLite.Item("nome_gatilho"), TypeCode.String, ""))
@@ -74,12 +74,11 @@ Public Class frmGatilhosDinamicos
                 strSQL = "UPDATE gatilhos SET consulta_sql='" & Replace(CStr(txtSQL.Text.Trim), "'", "''") & "', descricao='" & Replace(CStr(txtDescricao.Text.Trim), "'", "''") & "' WHERE id_gatilho=" & intIdGatilho & ""
             End If
             mySQLite.Execute(strSQL)
+            ' This runs only after a successful save, so a failed save keeps the typed text.
+            Cancelar()
 
         Catch ex As Exception
             SendError(ex.Message, ex.StackTrace, False, "", "", "")
-        Finally
-            ' This runs after a failed save too, so the typed text is discarded either way.
-            Cancelar()
         End Try
     End Sub
 
