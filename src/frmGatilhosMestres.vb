@@ -141,6 +141,7 @@ Public Class frmGatilhosMestres
             Dim indexFieldTrigger As Integer = -1
 
             cnWCC.ConnectionString = modDeclaracoes.strConnString
+            Try
             cnWCC.Open()
             ' Forward-only, read-only cursor: the rows are read once, in order.
             rsWCC.Open(strSQLConsult, cnWCC, 0, 1)
@@ -168,8 +169,10 @@ Public Class frmGatilhosMestres
 
             End If
 
-            rsWCC.Close()
-            cnWCC.Close()
+            Finally
+                If rsWCC.State <> ObjectStateEnum.adStateClosed Then rsWCC.Close()
+                If cnWCC.State <> ObjectStateEnum.adStateClosed Then cnWCC.Close()
+            End Try
 
         Catch ex As System.Exception
             SendError(ex.Message, ex.StackTrace)
