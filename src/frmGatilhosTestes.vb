@@ -63,6 +63,7 @@ Public Class frmGatilhosTestes
             lblStatus.Text = "Processo Iniciado [" & Format(Now, "HH:mm:ss") & "]"
             With objNFeGerarXML
                 .DBConnect()
+                Try
                 .DebugMode = chkGravaDebugXML.Checked
                 .SendToWS = chkEnviarSEFAZ.Checked
                 .ExecRotinas = chkExecutaAtualizacoes.Checked
@@ -71,7 +72,9 @@ Public Class frmGatilhosTestes
                 .cUFOrigem = cmbNFeUFOrigem.Value
                 .wsTimeOut = CType(txtWSTimeOut.Text, Integer)
                 .StartProcess()
-                .DBDisconnect()
+                Finally
+                    .DBDisconnect()
+                End Try
 
                 'Exibe valores do debug
                 With New angNFeXMLGen.OnDebug
@@ -105,7 +108,7 @@ Public Class frmGatilhosTestes
             ' elapsed time.
             StopWach.Stop()
             ts = StopWach.Elapsed
-            lblStatus.Text = "Tempo gasto [" & String.Format("{0:00}:{1:00}:{2:00}.{3:00}", ts.Hours, ts.Minutes, ts.Seconds, ts.Milliseconds / 10) & "]"
+            lblStatus.Text = "Tempo gasto [" & String.Format("{0:00}:{1:00}:{2:00}.{3:00}", ts.Hours, ts.Minutes, ts.Seconds, ts.Milliseconds \ 10) & "]"
         End Try
     End Sub
 
@@ -212,8 +215,7 @@ Public Class frmGatilhosTestes
         Dim objXML As New XmlDocument
         With objXML
             .PreserveWhitespace = True
-            ' This reads from strAppPath, while LimparArquivoValidacao writes to the working
-            ' directory. They are the same file only when the working directory is strAppPath.
+            ' This reads from strAppPath, where LimparArquivoValidacao also writes.
             .Load(strAppPath & "\validacao.xml")
 
             txtXMLOut.Text = .OuterXml
@@ -374,17 +376,20 @@ Public Class frmGatilhosTestes
                 nfeTimer = New angNFeXMLGen
                 With nfeTimer
                     .DBConnect()
-                    .StartProcess()
-                    .DBDisconnect()
+                    Try
+                        .StartProcess()
+                    Finally
+                        .DBDisconnect()
+                    End Try
                 End With
                 nfeTimer = Nothing
                 StopWach.Stop()
                 ts = StopWach.Elapsed
             End If
 
-            ' Milliseconds / 10 shows hundredths of a second. For example, 1.234 s elapsed shows
+            ' Milliseconds \ 10 shows hundredths of a second. For example, 1.234 s elapsed shows
             ' as 00:00:01.23.
-            lblStatus.Text = "Tempo gasto looping " & intLoopings & " [" & String.Format("{0:00}:{1:00}:{2:00}.{3:00}", ts.Hours, ts.Minutes, ts.Seconds, ts.Milliseconds / 10) & "]"
+            lblStatus.Text = "Tempo gasto looping " & intLoopings & " [" & String.Format("{0:00}:{1:00}:{2:00}.{3:00}", ts.Hours, ts.Minutes, ts.Seconds, ts.Milliseconds \ 10) & "]"
             intLoopings += 1
             tmrGatilhos.Enabled = True
 
@@ -404,7 +409,7 @@ Public Class frmGatilhosTestes
             ' The comment and the empty Repro root keep the file well formed, so OpenDebugXML can
             ' still load it when the routine writes nothing. XmlDocument.Load fails on a file
             ' without a root element.
-            objXMLWriter = XmlWriter.Create("validacao.xml", myXmlSettings)
+            objXMLWriter = XmlWriter.Create(strAppPath & "\validacao.xml", myXmlSettings)
 
             With objXMLWriter
                 .WriteComment("Sua rotina não criou, não retornou ou não validou XML.")
