@@ -74,6 +74,7 @@ Public Class frmQueryEditor
         Catch ex As Exception
             modFuncoes.SendError(ex.Message, ex.StackTrace, False, "", "", "")
         Finally
+            cn.Close()
             cn = Nothing
         End Try
 
@@ -189,6 +190,7 @@ Public Class frmQueryEditor
     Private Sub dgvTables_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTables.CellDoubleClick
 
         ' The first cell holds the table name returned by the LoadTables query.
+        If e.RowIndex < 0 Then Exit Sub
         RetornaCreateTable(modFuncoes.LetBD(dgvTables.Rows(e.RowIndex).Cells(0).Value))
 
     End Sub
@@ -262,15 +264,18 @@ Public Class frmQueryEditor
             connection.ConnectionString = modDeclaracoes.strMyDBString
             connection.Open()
 
-            Dim cmd As New SQLiteCommand(cBDTabelas, connection)
-            cmd.Parameters.AddWithValue("@tbl_name", myTable)
+            Using cmd As New SQLiteCommand(cBDTabelas, connection)
+                cmd.Parameters.AddWithValue("@tbl_name", myTable)
 
-            ' Shows the stored CREATE statement. Any error here is ignored silently.
-            txtMensagem.Text = CStr(cmd.ExecuteScalar())
+                ' Shows the stored CREATE statement. Any error here is ignored silently.
+                txtMensagem.Text = CStr(cmd.ExecuteScalar())
+            End Using
 
             tabQuery.SelectedIndex = 1
 
         Catch ex As Exception
+        Finally
+            connection.Close()
         End Try
 
     End Sub
