@@ -132,7 +132,7 @@ Module modDeclaracoes
                         Case 0
                             SendError("RePro não roda em Windows 95")
                         Case 10
-                            Select Case .Version.Revision.ToString
+                            Select Case .Version.Build.ToString & .ServicePack.Trim
                                 Case "2222A"
                                     SendError("RePro não roda em Windows 98SE")
                                 Case Else
