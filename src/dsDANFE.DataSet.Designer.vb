@@ -1,9 +1,9 @@
 Option Strict Off
 Option Explicit On
 
-' The parts of the generated typed DataSet that none of the eight slices holds: the DataSet itself
+' The parts of the generated typed DataSet that none of the other pieces holds: the DataSet itself
 ' (its tables and InitClass), the row-change delegates and event classes, and the table and row
-' members missing from the slices, in the generator's form.
+' members missing from the other pieces, in the generator's form.
 <Global.System.Serializable(),  _
  Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
  Global.System.ComponentModel.ToolboxItem(true),  _
