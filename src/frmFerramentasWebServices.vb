@@ -161,10 +161,8 @@ Public Class frmFerramentasWebServices
     End Sub
 
     Private Sub Editar()
-        Dim cR As String
         Try
             ' Editar reads the key from the grid's current row, not from the combos.
-            cR = Me.dgvResult.CurrentRowCel("cod_uf")
             With Me.dgvResult
                 mySQLite.Query("SELECT * FROM webservices WHERE cod_uf='" & Replace(.CurrentRowCel("cod_uf"), "'", "''") & "' " & _
                                        "AND tp_amb=" & .CurrentRowCel("tp_amb") & " " & _
