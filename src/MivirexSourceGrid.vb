@@ -127,7 +127,7 @@ Partial Public Class MivirexSourceGrid
     Private blnDeleteRows As Boolean
     Private blnInsertRows As Boolean
     Private blnReloadDatabase As Boolean
-    Private blnShort As Boolean
+    Private blnSortable As Boolean
     Private blnCellEdited As Boolean
     Private blnBusy As Boolean
     Private blnSortRows As Boolean = True
@@ -184,7 +184,7 @@ Partial Public Class MivirexSourceGrid
 
         ClearArrays()
 
-        blnShort = True
+        blnSortable = True
 
     End Sub
 
@@ -737,7 +737,7 @@ Partial Public Class MivirexSourceGrid
     Sub Clear()
         ' Re-enables the sorting that RowSpan switched off, since all merged data rows are about
         ' to go.
-        Me.blnShort = True
+        Me.blnSortable = True
         If Me.RowsCount <= intFixedRows Then Exit Sub
 
         ' Only rows after the fixed rows are removed.
@@ -1341,7 +1341,7 @@ Partial Public Class MivirexSourceGrid
         End With
 
         ' Sorting stays off until Clear.
-        blnShort = False
+        blnSortable = False
 
     End Sub
 
@@ -2255,7 +2255,7 @@ Partial Public Class MivirexSourceGrid
         If blnSortRows = False Then Exit Sub
         ' Sorting is skipped when SortRows is off, or after RowSpan has merged rows, until Clear
         ' runs.
-        If blnShort = False Then Exit Sub
+        If blnSortable = False Then Exit Sub
         MyBase.OnSortingRangeRows(e)
     End Sub
 

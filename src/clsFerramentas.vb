@@ -765,7 +765,7 @@ Public Class clsFerramentas
 
     Public Class XMLSign
 
-        Public Sub AssinarArquivo(ByVal FilePathInput As String, ByVal FilePathOutput As String, Optional ByVal Elemento As String = "", Optional ByVal Atrinuto As String = "")
+        Public Sub AssinarArquivo(ByVal FilePathInput As String, ByVal FilePathOutput As String, Optional ByVal Elemento As String = "", Optional ByVal Atributo As String = "")
             Dim Certificate As String = "CN=Mivirex Inc"
             Dim X509Cert As New Security.Cryptography.X509Certificates.X509Certificate2
             Dim MyUserStore As New Security.Cryptography.X509Certificates.X509Store("MY", Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
@@ -777,7 +777,7 @@ Public Class clsFerramentas
             Dim MyXMLDoc As New XmlDocument()
             MyXMLDoc.PreserveWhitespace = True
             MyXMLDoc.Load(FilePathInput)
-            SignXml(MyXMLDoc, X509Cert, Elemento, Atrinuto)
+            SignXml(MyXMLDoc, X509Cert, Elemento, Atributo)
             MyXMLDoc.Save(FilePathOutput)
         End Sub
 

@@ -236,11 +236,11 @@ Public Class frmFerramentasConfiguracoes
             Dim crypt As New ClsCrypto
             ' The connection password is ciphered before saving. PegaConfiguracoes reads it back
             ' with DeCifra, so both calls must use the same ClsCrypto.
-            Dim verysecutrekey As String = crypt.Cifra(txtConnPassword.Text)
+            Dim strSenhaCifrada As String = crypt.Cifra(txtConnPassword.Text)
 
             SalvaConfig("conn.tipo", "ODBC")
             SalvaConfig("conn.string", txtConnString.Text)
-            SalvaConfig("conn.senha", verysecutrekey)
+            SalvaConfig("conn.senha", strSenhaCifrada)
             SalvaConfig("conn.alarme", "N") 'não funciona mais
             SalvaConfig("conn.enviaremail", "N") 'não funciona mais
             SalvaConfig("conn.email", "") 'não funciona mais
