@@ -542,7 +542,7 @@ Public Class clsFerramentas
             Try
                 Dim PrimaryQuery As String = "SELECT pg_attribute.attname as column_name, format_type(pg_attribute.atttypid, pg_attribute.atttypmod) FROM pg_index, pg_class, pg_attribute WHERE pg_class.oid = '" + Me.TableName.Replace("'", "''") + "'::regclass AND indrelid = pg_class.oid AND pg_attribute.attrelid = pg_class.oid AND pg_attribute.attnum = any(pg_index.indkey) AND indisprimary"
 
-                rst.Open(PrimaryQuery, Me.myConnection, 0, 1)
+                rst.Open(PrimaryQuery, Me.myConnection, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
                 If Not rst.EOF Then
                     Do While Not rst.EOF

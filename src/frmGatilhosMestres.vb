@@ -144,7 +144,7 @@ Public Class frmGatilhosMestres
             Try
             cnWCC.Open()
             ' Forward-only, read-only cursor: the rows are read once, in order.
-            rsWCC.Open(strSQLConsult, cnWCC, 0, 1)
+            rsWCC.Open(strSQLConsult, cnWCC, CursorTypeEnum.adOpenForwardOnly, LockTypeEnum.adLockReadOnly)
 
             If Not rsWCC.EOF Then
 
