@@ -1272,7 +1272,7 @@ Partial Public Class MivirexSourceGrid
             End If
             If intFixedCols > 0 Then
                 ' ColStart must be at or after the first non-fixed column.
-                If ColStart <= intFixedCols - 1 Then
+                If ColStart < intFixedCols Then
                     Throw New Exception("A coluna inicial [ColStart] não pode ser coluna fixa de cabeçalho.")
                 End If
             End If

@@ -20,7 +20,6 @@ Public Class angMail
     Private PNU As Integer = 110
 
     Private lstMails As New ArrayList
-    Private emailSalvo As Boolean = False
 
 #Region "PROPERTIES"
 
@@ -164,8 +163,7 @@ Public Class angMail
                     End While
 
                     If messages.Trim <> String.Empty Then
-                        SalvarEmail(messages)
-                        If emailSalvo Then salvos.Add(index)
+                        If SalvarEmail(messages) Then salvos.Add(index)
                     End If
 
                 Next
@@ -273,8 +271,7 @@ Public Class angMail
 
 
                     If messages.Trim <> String.Empty Then
-                        SalvarEmail(messages)
-                        If emailSalvo Then salvos.Add(index)
+                        If SalvarEmail(messages) Then salvos.Add(index)
                     End If
                 Next
 
@@ -298,8 +295,7 @@ Public Class angMail
 
     End Function
 
-    Private Sub SalvarEmail(Content As String)
-        emailSalvo = False
+    Private Function SalvarEmail(Content As String) As Boolean
         Try
             ' A message saved within the same second, or twelve hours later with "hh", gets "_1",
             ' then "_2", rather than overwriting.
@@ -314,11 +310,12 @@ Public Class angMail
             sw.Write(Content)
             sw.Close()
             sw = Nothing
-            emailSalvo = True
+            Return True
         Catch ex As Exception
             modFuncoes.SendError(ex.Message, ex.StackTrace, False, "", "", "")
+            Return False
         End Try
-    End Sub
+    End Function
 
     Public Sub SalvarAnexos()
         ' The folder is listed first so that files written during processing are not picked up.

@@ -402,7 +402,7 @@ Partial Public Class angNFeXMLGen
             '---------------- FIM TRANSFORMACOES ------------------
             Return True
         Catch ex As Exception
-            If (rstData.State And ObjectStateEnum.adStateOpen) = ObjectStateEnum.adStateOpen Then rstData.Close()
+            If rstData.State <> ObjectStateEnum.adStateClosed Then rstData.Close()
             OnSQLFase(strTemplate, _
                         OnSQLTypes.on_create_error, _
                         "1.1", _

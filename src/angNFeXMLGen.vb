@@ -491,7 +491,7 @@ Sair:
             rs1.Close()
             Return True
         Catch ex As Exception
-            If (rs1.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs1.Close()
+            If rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
             OnSQLFase(strTemplate, OnSQLTypes.on_send_error, "3.1", "Erro ao enviar e-mail no gatilho [" & strTemplate & "]", ex.Message, "")
             SendError(ex.Message, ex.StackTrace, blnSilentModeError, "", "", "")
             Return False

@@ -181,10 +181,8 @@ Public Class clsFerramentas
                 Dim rightColumnWidth = 0
                 Dim leftColumnWidth = 0
 
-                Dim pen As Pen = New Pen(Brushes.Black)
                 graphics.FillRectangle(SystemBrushes.Control, cellBounds)
                 graphics.DrawLine(SystemPens.ControlDark, cellBounds.Left, cellBounds.Bottom - 1, cellBounds.Right, cellBounds.Bottom - 1)
-                pen.Dispose()
 
                 If Me.ColumnIndex = m_nRightColumn Then
                     graphics.DrawLine(SystemPens.ControlDark, cellBounds.Right - 1, cellBounds.Top, cellBounds.Right - 1, cellBounds.Bottom)
