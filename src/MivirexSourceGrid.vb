@@ -146,15 +146,16 @@ Partial Public Class MivirexSourceGrid
 #Region " VARIÁVEIS COMPARTILHADAS "
 
     ''' <summary>
-    ''' These are Shared: every grid instance reads and writes the same current position, value and
-    ''' new-row flag.
+    ''' Each grid keeps its own current position, value and new-row flag. Current reads them from
+    ''' GradeAtual, the grid whose cell last took focus.
     ''' </summary>
-    Private Shared CurrentRow As Integer
-    Private Shared CurrentCol As Integer
-    Private Shared CurrentRowNew As Integer
-    Private Shared CurrentValue As Object
-    Private Shared CurrentValueOld As Object
-    Private Shared blnNewRow As Boolean
+    Private CurrentRow As Integer
+    Private CurrentCol As Integer
+    Private CurrentRowNew As Integer
+    Private CurrentValue As Object
+    Private CurrentValueOld As Object
+    Private blnNewRow As Boolean
+    Private Shared GradeAtual As MivirexSourceGrid
 #End Region
 
 #Region " VARIÁVEIS DE TIPO STRING "
@@ -167,7 +168,8 @@ Partial Public Class MivirexSourceGrid
 
     Sub New()
 
-        ' Constructing any grid resets the shared current position for all grids.
+        ' A new grid has no current cell, and Current reads it until a cell takes focus.
+        GradeAtual = Me
         CurrentRow = -1
         CurrentCol = -1
         CurrentValue = DBNull.Value
@@ -1593,29 +1595,29 @@ Partial Public Class MivirexSourceGrid
 
     Public Class Current
         ''' <summary>
-        ''' Exposes the shared current cell. It reflects whichever grid last updated it.
+        ''' Exposes the current cell of GradeAtual.
         ''' </summary>
         Public Shared ReadOnly Property Row() As Integer
             Get
-                Return CurrentRow
+                Return GradeAtual.CurrentRow
             End Get
         End Property
 
         Public Shared ReadOnly Property Col() As Integer
             Get
-                Return CurrentCol
+                Return GradeAtual.CurrentCol
             End Get
         End Property
         Public Shared ReadOnly Property Value() As Object
             Get
                 ' A missing value is returned as the text form of DBNull instead of Nothing.
-                If CurrentValue Is Nothing Then Return DBNull.Value.ToString
-                Return CurrentValue
+                If GradeAtual.CurrentValue Is Nothing Then Return DBNull.Value.ToString
+                Return GradeAtual.CurrentValue
             End Get
         End Property
         Public Shared ReadOnly Property IsNewRow() As Boolean
             Get
-                Return blnNewRow
+                Return GradeAtual.blnNewRow
             End Get
         End Property
 
@@ -2061,6 +2063,7 @@ Partial Public Class MivirexSourceGrid
 
     Private Sub SetCurrentvalues(ByVal sender As Object)
         Dim context As CellContext = DirectCast(sender, CellContext)
+        GradeAtual = Me
         CurrentValue = context.Value
         CurrentValueOld = context.Value
         CurrentCol = context.CellRange.Start.Column

@@ -184,7 +184,7 @@ Public Class ControlesTests
                                              Assert.Equal(3, info.MivirexSourceGrid1(6, 1))
                                          End Sub)
 
-        Mouse(grade, 2, 1, "OnMouseDown", "OnMouseClick")
+        ' the info window's own grid leaves this grid's current row alone
         Assert.Equal(1, FecharDialogos(Sub() Menu(grade, "Linha", "Excluir")))
         Assert.Equal("Excluir a linha 2?", Mensagens(0))
         Assert.Equal(3, grade.RowsCount)
