@@ -11,7 +11,7 @@ Public Class MivirexTextBox
     Private BGColorDefault_ As System.Drawing.Color = Me.BackColor
     Private Mascara_ As String
     Private MascaraPredefinida_ As DataPreMask
-    Private MascaraLostFocus_ As String
+    Protected MascaraLostFocus_ As String
     Private EnterToTab_ As Boolean = True
     Private ParentEnabled As Boolean
 
@@ -269,10 +269,10 @@ Public Class MivirexTextBox
                         valor = Convert.ToDecimal(_Text)
                     End If
                     _Text = Format(valor, MascaraLostFocus_)
-                    ' Keeps the rightmost characters. With MaxLength 6, "1,234.50" becomes
-                    ' "234.50".
+                    ' A formatted value longer than MaxLength leaves the text unchanged, so with
+                    ' MaxLength 6 "1234.50" stays as typed and no digit is lost.
                     If _Text.Length > Me.MaxLength Then
-                        _Text = Microsoft.VisualBasic.Right(_Text, Me.MaxLength)
+                        Return Text
                     End If
                 Case DataType.Numerico
                     Dim valor As Object

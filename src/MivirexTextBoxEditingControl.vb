@@ -1,6 +1,6 @@
 ''' <summary>
-''' Grid editing control for typed cells; it formats the value according to TipoDados and Mascara
-''' when the grid reads it.
+''' Grid editing control for typed cells; it formats the value according to TipoDados and its mask
+''' (custom or predefined) when the grid reads it.
 ''' </summary>
 Friend Class MivirexTextBoxEditingControl
     Inherits MivirexTextBox
@@ -108,22 +108,22 @@ Friend Class MivirexTextBoxEditingControl
             Select Case Me.TipoDados
                 Case DataType.AlfanumericoComSimbolos, DataType.AlfanumericoSemSimbolos
                 Case DataType.Monetario
-                    ' Blank money becomes zero, so "   " is committed as Format(0D, Mascara)
-                    ' rather than empty.
+                    ' Blank money becomes zero, so "   " is committed as a formatted zero rather
+                    ' than empty.
                     If ResultString.Trim = String.Empty Then
                         DataResult = Convert.ToDecimal("0")
                     Else
                         ResultString = TrataNull(ResultString, TypeCode.Decimal, "")
                         DataResult = Convert.ToDecimal(ResultString)
                     End If
-                    ResultString = Format(DataResult, Mascara)
+                    ResultString = Format(DataResult, MascaraLostFocus_)
                 Case DataType.Numerico
                     If ResultString.Trim = String.Empty Then
                         ResultString = "0"
                     End If
                     ' ToInt64 rejects fractions, so "1.5" throws and falls back to the raw text.
                     DataResult = Convert.ToInt64(ResultString)
-                    ResultString = Format(DataResult, Mascara)
+                    ResultString = Format(DataResult, MascaraLostFocus_)
             End Select
             Return ResultString
 

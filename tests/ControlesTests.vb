@@ -221,4 +221,13 @@ Public Class ControlesTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub Caixa_monetaria_guarda_todos_os_digitos_e_o_editor_formata_com_a_mascara_predefinida()
+        Dim caixa As New MivirexTextBox With {.TipoDados = MivirexTextBox.DataType.Monetario, .Mascara = "#,##0.00", .Text = "12345"}
+        Assert.Equal("12345", Privado(caixa, "AplicaDados"))
+        Dim editor As New MivirexTextBoxEditingControl With {.EditingControlDataGridView = New DataGridView, .TipoDados = MivirexTextBox.DataType.Monetario,
+                                                             .MascaraPredefinida = MivirexTextBox.DataPreMask.Monetario2Dec, .Text = "1234"}
+        Assert.Equal(Format(1234D, "#,##0.00"), editor.EditingControlFormattedValue)
+    End Sub
+
 End Class
