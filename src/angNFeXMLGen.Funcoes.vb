@@ -532,8 +532,8 @@ Partial Public Class angNFeXMLGen
 
             Public Shared Sub Template(ByVal Template As String)
 
-                ' This clears the selection, so the properties return "{NotFound}" until Item is
-                ' called again.
+                ' This clears the selection, so the properties return "{NotFound}" (intItem -1)
+                ' until Item is called again.
                 intItemFound = -1
                 For i As Integer = 0 To intListUbound - 1
                     If lstCampos(i).strTemplate = Template Then
@@ -571,7 +571,7 @@ Partial Public Class angNFeXMLGen
 
             Public Shared ReadOnly Property intItem() As Integer
                 Get
-                    If intItemFound = -1 Then Return "{NotFound}"
+                    If intItemFound = -1 Then Return -1
                     intItem = lstCampos(intItemFound).intItem
                 End Get
             End Property
