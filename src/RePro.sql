@@ -1,6 +1,6 @@
 -- RePro.db3: schema and the rows the program needs to start. The build makes RePro.db3 from this file.
 -- usuarios.senha = lower-hex MD5("<password>|<strMySysPassword>"); initial passwords: admin/admin, user/user.
--- configuracoes.conn.senha = ClsCrypto.Cifra("") with key version 1.01.
+-- configuracoes.conn.senha and mail.login.password = ClsCrypto.Cifra("") with key version 1.01.
 CREATE TABLE configuracoes (nome TEXT PRIMARY KEY, valor TEXT);
 CREATE TABLE usuarios (usuario TEXT PRIMARY KEY, senha TEXT, nivel INTEGER NOT NULL);
 CREATE TABLE ufs (cod_uf TEXT PRIMARY KEY, uf TEXT, descricao TEXT);
@@ -50,7 +50,7 @@ INSERT INTO configuracoes VALUES ('mail.port', '25');
 INSERT INTO configuracoes VALUES ('mail.ssl', 'N');
 INSERT INTO configuracoes VALUES ('mail.html', 'N');
 INSERT INTO configuracoes VALUES ('mail.login.username', '');
-INSERT INTO configuracoes VALUES ('mail.login.password', '');
+INSERT INTO configuracoes VALUES ('mail.login.password', '1fYOVJuFy70=');
 INSERT INTO configuracoes VALUES ('mail.nfe.subject', '{mail.subject}');
 INSERT INTO configuracoes VALUES ('mail.nfe.body.text', '{mail.body}');
 INSERT INTO configuracoes VALUES ('mail.nfe.body.html', '{mail.body}');

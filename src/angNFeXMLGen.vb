@@ -581,7 +581,7 @@ Sair:
 
             Dim Smtp_Server As New SmtpClient(GetConfig("mail.smtp"))
             Dim SMTPUserName As String = GetConfig("mail.login.username")
-            Dim SMTPPassword As String = GetConfig("mail.login.password")
+            Dim SMTPPassword As String = New ClsCrypto().DeCifra(GetConfig("mail.login.password"))
             Dim SMTPUseSSL As String = GetConfig("mail.ssl")
             Dim SMTPPort As String = TrataNull(GetConfig("mail.port"), TypeCode.Int16, "")
 

@@ -234,8 +234,8 @@ Public Class frmFerramentasConfiguracoes
         Try
 
             Dim crypt As New ClsCrypto
-            ' The connection password is ciphered before saving. PegaConfiguracoes reads it back
-            ' with DeCifra, so both calls must use the same ClsCrypto.
+            ' The connection and mail passwords are ciphered before saving. PegaConfiguracoes reads
+            ' them back with DeCifra, so both calls must use the same ClsCrypto.
             Dim strSenhaCifrada As String = crypt.Cifra(txtConnPassword.Text)
 
             SalvaConfig("conn.tipo", "ODBC")
@@ -275,7 +275,7 @@ Public Class frmFerramentasConfiguracoes
             ' unchecked.
             SalvaConfig("mail.html", IIf(chkMailHTML.Checked, "S", "N"))
             SalvaConfig("mail.login.username", txtMailLoginUsername.Text)
-            SalvaConfig("mail.login.password", txtMailLoginPassword.Text)
+            SalvaConfig("mail.login.password", crypt.Cifra(txtMailLoginPassword.Text))
             SalvaConfig("mail.nfe.subject", txtMailNFESubject.Text)
             SalvaConfig("mail.nfe.body.text", txtMailNFEBodyText.Text)
             SalvaConfig("mail.nfe.body.html", txtMailNFEBodyHTML.Text)
@@ -331,7 +331,7 @@ Public Class frmFerramentasConfiguracoes
             txtMailSMTP.Text = BuscaConfig("mail.smtp")
             chkMailHTML.Checked = IIf(BuscaConfig("mail.html") = "S", True, False)
             txtMailLoginUsername.Text = BuscaConfig("mail.login.username")
-            txtMailLoginPassword.Text = BuscaConfig("mail.login.password")
+            txtMailLoginPassword.Text = crypt.DeCifra(BuscaConfig("mail.login.password"))
             txtMailNFESubject.Text = BuscaConfig("mail.nfe.subject")
             txtMailNFEBodyText.Text = BuscaConfig("mail.nfe.body.text")
             txtMailNFEBodyHTML.Text = BuscaConfig("mail.nfe.body.html")

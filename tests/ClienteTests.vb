@@ -50,6 +50,7 @@ Public Class ClienteTests
         frm.txtPastaSchemas.Text = strPasta
         frm.cmbNFeUF.Buscar = "43"
         frm.txtMailSMTP.Text = "127.0.0.1"
+        frm.txtMailLoginPassword.Text = "segredo"
         Dim validade As String = frm.lblCertValidade.Text
         frm.lblCertValidade.Text = Now.AddDays(-1).ToString
         FecharDialogos(Sub() Clicar(frm.tbPadrao, "GR"))
@@ -59,6 +60,7 @@ Public Class ClienteTests
         FecharDialogos(Sub() Clicar(frm.tbPadrao, "GR"))
         Assert.Equal(strPasta, BuscaConfig("caminhos.schemas"))
         Assert.NotEqual("repro", BuscaConfig("conn.senha"))
+        Assert.NotEqual("segredo", BuscaConfig("mail.login.password"))
         Assert.Contains("Pwd=repro", strConnString)
 
         frm.txtNFeNameSpace.Text = "outro"
@@ -69,6 +71,7 @@ Public Class ClienteTests
         frm = AbrirConfiguracoes()
         Assert.Equal("43", frm.cmbNFeUF.Value)
         Assert.Equal("repro", frm.txtConnPassword.Text)
+        Assert.Equal("segredo", frm.txtMailLoginPassword.Text)
         Assert.Equal(cert.Subject, frm.txtCertNome.Text)
 
         Dim strCaixa As String = Path.Combine(Pasta(), "caixa")
