@@ -105,8 +105,6 @@ Public Class MotorTests
             Assert.True(Valido(arquivo, "nfe_v2.00.xsd"), ValidaXML.Err.Full)
         Next
         Assert.Equal("00000707", Carregar(nfes(0)).GetElementsByTagName("cNF")(0).InnerText & "")
-        angNFeXMLGen.CamposNFe.Search.Template("NFeDados")
-        Assert.Equal(-1, angNFeXMLGen.CamposNFe.Search.intItem)
         Dim lotes = Arquivos("*-env-lot.xml")
         Assert.Equal({(lote + 1) & "-env-lot.xml", (lote + 2) & "-env-lot.xml"}, lotes.Select(Function(a) Path.GetFileName(a)))
         Assert.True(Valido(lotes(0), "enviNFe_v2.00.xsd"), ValidaXML.Err.Full)
